@@ -1,0 +1,344 @@
+Option Explicit On
+Partial Public Class frmdsQuestions
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents optfr1A0 As System.Windows.Forms.RadioButton
+    Public WithEvents optfr1A1 As System.Windows.Forms.RadioButton
+    Public WithEvents optfr1B0 As System.Windows.Forms.RadioButton
+    Public WithEvents optfr1B1 As System.Windows.Forms.RadioButton
+
+
+    ''' <summary>
+    ''' Set this before the form loads, because Load parses it. After collector runs, the getter
+    ''' returns the rebuilt string.
+    ''' </summary>
+    Public Property dsDataLoad() As String  'receives data from calling form
+        Get
+            dsDataLoad = dsDataStr
+        End Get
+        Set(ByVal value As String)
+            dsDataStr = value
+        End Set
+    End Property
+
+
+    WriteOnly Property contactName() As String  'sends the contact's name
+        Set(ByVal value As String)
+            lblname.Text = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Setting shows the current value and clears the new one, so the getter returns an empty
+    ''' string until a new style is assigned.
+    ''' </summary>
+    Public Property primaryDS() As String  'sends primary and secondary DS to ds Determine
+        Set(ByVal value As String)
+            lblpds.Text = value
+            newPDS = ""
+        End Set
+        Get
+            primaryDS = newPDS
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Behaves like primaryDS: the getter returns the new value, not the one shown in the label.
+    ''' </summary>
+    Public Property secondaryDS() As String
+        Set(ByVal value As String)
+            lblsds.Text = value
+            newSDS = ""
+        End Set
+        Get
+            secondaryDS = newSDS
+        End Get
+    End Property
+
+    Private Sub Label4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+
+    End Sub
+
+    Private Sub decisionStylesQuestions_Load( _
+     ByVal sender As Object, ByVal e As System.EventArgs) _
+     Handles MyBase.Load
+
+        Dim N, x1 As Short
+
+        checkblock = False
+        helpt = "Decision Style Questionnaire"
+        helpt += vbCrLf & vbCrLf
+        helpt += "Unless otherwise indicated, you may check one item for each question.  "
+        helpt += "If you have not observed what is asked, do not check anything.  "
+        helpt += "You may change answers or check new answers at a future date.  "
+        helpt += "These changes or additions may change the Decision Style indication for the person."
+        helpt += vbCrLf & vbCrLf
+        helpt += "When you click the Finished button, a decision style will be determined based on your responses.  "
+        helpt += "You can choose to insert this determination into the contact data at this time.  "
+        helpt += vbCrLf & vbCrLf
+        helpt += "You can override these calculated determinations at any time by "
+        helpt += "manually updating the appropriate list box in the contact window."
+        helpt += vbCrLf & vbCrLf
+        txthelp.Text = helpt
+
+
+        lblNewPDS.Visible = False
+        lblNewSDS.Visible = False
+        'get current data
+        For N = 1 To 100
+            dsData(N) = 0
+        Next
+        Dim dscol As String 'dscoll has the ds column
+        dscol = dsDataStr
+        N = 0
+
+
+        ' Each value must be followed by a semicolon, as collector writes it; the text after the
+        ' last semicolon is never read as a value. For example, " 1; 0; 2;" gives dsData(1)=1,
+        ' dsData(2)=0 and dsData(3)=2.
+        Do While Len(dscol) > 0
+            x1 = InStr(dscol, ";")
+            If x1 > 0 Then
+                N = N + 1
+                ' Val skips the leading space that Str puts before non-negative numbers, so " 1"
+                ' reads back as 1.
+                dsData(N) = Val(Mid(dscol, 1, x1 - 1))
+                ' Parsing stops after the 91st value, so positions above 91 are never filled from
+                ' the string and keep the zero set above.
+                If N > 90 Then
+                    dscol = ""
+                End If
+                ' When the semicolon is the last character, nothing is left to parse and the loop
+                ' ends.
+                If Len(dscol) > x1 Then
+                    dscol = Mid(dscol, x1 + 1)
+                Else
+                    dscol = ""
+                End If
+            End If
+        Loop
+        Dim x As Short = 0
+
+        ' Any nonzero value checks the option and zero clears it. Positions 1 to 4 hold the two
+        ' option pairs of frame 1.
+        optfr1A0.Checked = dsData(1)
+        optfr1A1.Checked = dsData(2)
+        x = 2
+        optfr1B0.Checked = dsData(3)
+        optfr1B1.Checked = dsData(4)
+        x = 4
+        'Data Frame 2
+        chkfr2Yes0.CheckState = dsData(5)
+        chkfr2Yes1.CheckState = dsData(6)
+        chkfr2Yes2.CheckState = dsData(7)
+        chkfr2Yes3.CheckState = dsData(8)
+        chkfr2Yes4.CheckState = dsData(9)
+        chkfr2Yes5.CheckState = dsData(10)
+        x = 10
+        chkfr2No0.CheckState = dsData(11)
+        chkfr2No1.CheckState = dsData(12)
+        chkfr2No2.CheckState = dsData(13)
+        chkfr2No3.CheckState = dsData(14)
+        chkfr2No4.CheckState = dsData(15)
+        chkfr2No5.CheckState = dsData(16)
+        x = 16
+        'data frame 3
+        chkfr3Yes0.CheckState = dsData(17)
+        chkfr3Yes1.CheckState = dsData(18)
+        chkfr3Yes2.CheckState = dsData(19)
+        chkfr3Yes3.CheckState = dsData(20)
+        chkfr3Yes4.CheckState = dsData(21)
+        x = 21
+        chkfr3No0.CheckState = dsData(22)
+        chkfr3No1.CheckState = dsData(23)
+        chkfr3No2.CheckState = dsData(24)
+        chkfr3No3.CheckState = dsData(25)
+        chkfr3No4.CheckState = dsData(26)
+        x = 26
+        'data frame 4
+        chkfr40.CheckState = dsData(27)
+        chkfr41.CheckState = dsData(28)
+        chkfr42.CheckState = dsData(29)
+        chkfr43.CheckState = dsData(30)
+        chkfr44.CheckState = dsData(31)
+        chkfr45.CheckState = dsData(32)
+        chkfr46.CheckState = dsData(33)
+        x = 33
+        'data frame 5
+        chkfr50.CheckState = dsData(34)
+        chkfr51.CheckState = dsData(35)
+        chkfr52.CheckState = dsData(36)
+        chkfr53.CheckState = dsData(37)
+        chkfr54.CheckState = dsData(38)
+        chkfr55.CheckState = dsData(39)
+        chkfr56.CheckState = dsData(40)
+        chkfr57.CheckState = dsData(41)
+        chkfr58.CheckState = dsData(42)
+        chkfr59.CheckState = dsData(43)
+        chkfr510.CheckState = dsData(44)
+        chkfr511.CheckState = dsData(45)
+        chkfr512.CheckState = dsData(46)
+        chkfr513.CheckState = dsData(47)
+        x = 47
+        'data frame 6
+        chkfr60.CheckState = dsData(48)
+        chkfr61.CheckState = dsData(49)
+        chkfr62.CheckState = dsData(50)
+        chkfr63.CheckState = dsData(51)
+        chkfr64.CheckState = dsData(52)
+        chkfr65.CheckState = dsData(53)
+        chkfr66.CheckState = dsData(54)
+        chkfr67.CheckState = dsData(55)
+        chkfr68.CheckState = dsData(56)
+        chkfr69.CheckState = dsData(57)
+        x = 57
+        'data frame 7
+        chkfr70.CheckState = dsData(58)
+        chkfr71.CheckState = dsData(59)
+        chkfr72.CheckState = dsData(60)
+        chkfr73.CheckState = dsData(61)
+        chkfr74.CheckState = dsData(62)
+        x = 62
+        'data frame 8
+        chkfr80.CheckState = dsData(63)
+        chkfr81.CheckState = dsData(64)
+        chkfr82.CheckState = dsData(65)
+        chkfr83.CheckState = dsData(66)
+        chkfr84.CheckState = dsData(67)
+        chkfr85.CheckState = dsData(68)
+        chkfr86.CheckState = dsData(69)
+        chkfr87.CheckState = dsData(70)
+        chkfr88.CheckState = dsData(71)
+        chkfr89.CheckState = dsData(72)
+        chkfr810.CheckState = dsData(73)
+        chkfr811.CheckState = dsData(74)
+
+    End Sub
+
+    Private Sub cmdCloseHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        PanelHelp.Visible = False
+    End Sub
+
+    Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp.Click
+
+        ' Keeps the panel 15 pixels in from the right edge of the client area and 5 pixels from
+        ' the top, whatever the form's width.
+        PanelHelp.Left = Me.ClientRectangle.Width - PanelHelp.Width - 15
+        PanelHelp.Top = 5
+
+        PanelHelp.Visible = True
+
+    End Sub
+
+    ''' <summary>
+    ''' Reads every answer back into dsData and rebuilds dsDataStr in the same order that Load
+    ''' parses it.
+    ''' </summary>
+    Sub collector()
+        Dim x As Short = 0
+
+        dsData(1) = optfr1A0.Checked
+        dsData(2) = optfr1A1.Checked
+        x = 2
+        dsData(3) = optfr1B0.Checked
+        dsData(4) = optfr1B1.Checked
+        x = 4
+        'Data Frame 2
+        dsData(5) = chkfr2Yes0.CheckState
+        dsData(6) = chkfr2Yes1.CheckState
+        dsData(7) = chkfr2Yes2.CheckState
+        dsData(8) = chkfr2Yes3.CheckState
+        dsData(9) = chkfr2Yes4.CheckState
+        dsData(10) = chkfr2Yes5.CheckState
+        dsData(11) = chkfr2No0.CheckState
+        dsData(12) = chkfr2No1.CheckState
+        dsData(13) = chkfr2No2.CheckState
+        dsData(14) = chkfr2No3.CheckState
+        dsData(15) = chkfr2No4.CheckState
+        dsData(16) = chkfr2No5.CheckState
+        x = 16
+        'data frame 3
+        dsData(17) = chkfr3Yes0.CheckState
+        dsData(18) = chkfr3Yes1.CheckState
+        dsData(19) = chkfr3Yes2.CheckState
+        dsData(20) = chkfr3Yes3.CheckState
+        dsData(21) = chkfr3Yes4.CheckState
+        dsData(22) = chkfr3No0.CheckState
+        dsData(23) = chkfr3No1.CheckState
+        dsData(24) = chkfr3No2.CheckState
+        dsData(25) = chkfr3No3.CheckState
+        dsData(26) = chkfr3No4.CheckState
+        'data frame 4
+        dsData(27) = chkfr40.CheckState
+        dsData(28) = chkfr41.CheckState
+        dsData(29) = chkfr42.CheckState
+        dsData(30) = chkfr43.CheckState
+        dsData(31) = chkfr44.CheckState
+        dsData(32) = chkfr45.CheckState
+        dsData(33) = chkfr46.CheckState
+        'data frame 5
+        dsData(34) = chkfr50.CheckState
+        dsData(35) = chkfr51.CheckState
+        dsData(36) = chkfr52.CheckState
+        dsData(37) = chkfr53.CheckState
+        dsData(38) = chkfr54.CheckState
+        dsData(39) = chkfr55.CheckState
+        dsData(40) = chkfr56.CheckState
+        dsData(41) = chkfr57.CheckState
+        dsData(42) = chkfr58.CheckState
+        dsData(43) = chkfr59.CheckState
+        dsData(44) = chkfr510.CheckState
+        dsData(45) = chkfr511.CheckState
+        dsData(46) = chkfr512.CheckState
+        dsData(47) = chkfr513.CheckState
+        x = 47
+        'data frame 6
+        dsData(48) = chkfr60.CheckState
+        dsData(49) = chkfr61.CheckState
+        dsData(50) = chkfr62.CheckState
+        dsData(51) = chkfr63.CheckState
+        dsData(52) = chkfr64.CheckState
+        dsData(53) = chkfr65.CheckState
+        dsData(54) = chkfr66.CheckState
+        dsData(55) = chkfr67.CheckState
+        dsData(56) = chkfr68.CheckState
+        dsData(57) = chkfr69.CheckState
+        x = 57
+        'data frame 7
+        dsData(58) = chkfr70.CheckState
+        dsData(59) = chkfr71.CheckState
+        dsData(60) = chkfr72.CheckState
+        dsData(61) = chkfr73.CheckState
+        dsData(62) = chkfr74.CheckState
+        x = 62
+        'data frame 8
+        dsData(63) = chkfr80.CheckState
+        dsData(64) = chkfr81.CheckState
+        dsData(65) = chkfr82.CheckState
+        dsData(66) = chkfr83.CheckState
+        dsData(67) = chkfr84.CheckState
+        dsData(68) = chkfr85.CheckState
+        dsData(69) = chkfr86.CheckState
+        dsData(70) = chkfr87.CheckState
+        dsData(71) = chkfr88.CheckState
+        dsData(72) = chkfr89.CheckState
+        dsData(73) = chkfr810.CheckState
+        dsData(74) = chkfr811.CheckState
+
+        'collect data into the ds string
+        Dim x1 As Short
+        dsDataStr = ""
+        ' Only positions 1 to 74 are written, so the rebuilt string always holds exactly 74
+        ' values.
+        For x1 = 1 To 74
+            ' Str adds a leading space for non-negative values, so the string looks like " 1;
+            ' 0;...", and Load accepts that form.
+            dsDataStr = dsDataStr & Str(dsData(x1)) & ";"
+        Next
+
+
+    End Sub
+
+
+
+End Class
