@@ -48,6 +48,33 @@ Partial Public Class frmPowerChart
         End If
     End Sub
 
+    ''' <summary>
+    ''' Builds a new chart from crec and the lines in orec: counts each contact's connections,
+    ''' sorts them most connected first, lists hubs and nodes, places the hubs from the root out,
+    ''' lays out the page and draws. drawNewPchart saves the positions, so PCMade is then True.
+    ''' </summary>
+    Public Sub newpc()
+        Dim i As Short
+        nodecheck()
+        connectsort()
+        ' The steps below fill these without resizing them. Hubs and placed blocks are contacts,
+        ' so at most crecs; a hub lists at most two blocks per line, so its list, cg and a
+        ' HubChart row stay within 2 * objrecs, in at most crecs + 1 rows. PageMap reads HubChart
+        ' from 1 to 12 each way.
+        ReDim hub(crecs), BUList(crecs), cg(2 * objrecs), HubChart(crecs + 12, 2 * objrecs + 12)
+        For i = 1 To crecs
+            ReDim hub(i).dC(2 * objrecs)
+        Next
+        makehubnodelist()
+        placeHubs()
+        PageMap()
+        ' drawNewPchart fills prec from slot 0, with the same headroom drawExistingPchart gives.
+        ReDim prec(objrecs + 100)
+        pCrec = 0
+        precs = 0
+        drawNewPchart()
+    End Sub
+
     Public Function prepPowerChart() As Boolean
         'Prep mDraw
         mDrawPC.PicWidth = 0

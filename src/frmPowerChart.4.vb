@@ -86,9 +86,6 @@ Partial Public Class frmPowerChart
                     ' With two or fewer items there is nothing to reorder.
                     If icG > 2 Then OptimizeVGroup(icG)
                     For cH = 1 To icG
-                        ' j advances even when a block is skipped as already placed, so that slot
-                        ' in the row is left as zero.
-                        j += 1
                         match = False
                         For bu = 1 To BUcount
                             If cg(cH) = BUList(bu) Then
@@ -96,6 +93,7 @@ Partial Public Class frmPowerChart
                             End If
                         Next
                         If match = False Then
+                            j += 1
                             HubChart(i, j) = cg(cH)
                             BUcount += 1
                             BUList(BUcount) = cg(cH)
@@ -103,8 +101,6 @@ Partial Public Class frmPowerChart
                     Next cH
                 End If
             Next
-            ' chart_row counts every slot, including zeros, and a zero matches no hub on the next
-            ' pass.
             chart_row = j
             ReDim cI(chart_row)
             For cH = 1 To chart_row

@@ -21,7 +21,7 @@ Public Class frmSelectorNew
 
 
             For i As Short = 1 To xcnt
-                If activeAccountID = lstAccounts.Items(i - 1).itemdata Then
+                If activeAccountID = accountsX(lstAccounts.Items(i - 1).itemdata).accountID Then
                     lstAccounts.SelectedIndex = i - 1
                     Exit For
                 End If
@@ -133,7 +133,7 @@ Public Class frmSelectorNew
             End If
         Next i
 
-        If lstAccounts.Items.Count > 25 Then
+        If lstAccounts.Items.Count >= 25 Then
             Dim message As String
             Dim msgstyle As Short
             Dim caption As String
@@ -212,6 +212,7 @@ Public Class frmSelectorNew
         f.MdiParent = SAMmain
         activeAccountID = n
         activeAccountName = acct
+        accountsIndex = indx2
         f.Show()
         Me.Close()
 
