@@ -1,0 +1,222 @@
+''' <summary>
+''' The org chart (frmOrgChart) of an account chosen in the selector, drawn on the MetaDraw
+''' stand-in and used with its toolbars and the mouse.
+''' </summary>
+Public Class OrgChartTests
+
+    Private window As frmSAMmain
+
+    ''' <summary>
+    ''' Saves a chart of two blocks, Ann Lee over Bo Ng, joined by an org line and a one-way
+    ''' influence line, then opens it as a user does: start-up, selector, Select.
+    ''' </summary>
+    Private Function OpenChart() As frmOrgChart
+        NewDataFolder()
+        globals.reg.password = "pw"
+        main.saveRegistration()
+        Dim acc As New accountstype
+        acc.accountName = "Acme"
+        acc.com1 = "Board"
+        globals.activeAccountID = CInt(main.addNewAccount(acc))
+        ReDim globals.orec(10)
+        globals.orec(0) = Record("block", 1000, 1000, 2510, 1450)
+        globals.orec(0).blockID = 1
+        globals.orec(0).lastname = "Lee"
+        globals.orec(0).firstname = "Ann"
+        globals.orec(0).title = "CEO"
+        globals.orec(1) = Record("block", 1000, 3000, 2510, 3450)
+        globals.orec(1).blockID = 2
+        globals.orec(1).lastname = "Ng"
+        globals.orec(2) = Record("oline", 1700, 1450, 1700, 3000)
+        globals.orec(3) = Record("iline", 1200, 1200, 1200, 3200)
+        globals.orec(3).startOrgBlk = 1
+        globals.orec(3).endOrgBlk = 2
+        globals.orec(3).ilinetype = 1
+        globals.objrecs = 4
+        main.saveDBS()
+
+        Using d As New Dialogs(Login("pw"))
+            window = StartProgram()
+        End Using
+        DirectCast(window.MdiChildren.Single(), frmSelectorNew).cmdSelect.PerformClick()
+        Return window.MdiChildren.OfType(Of frmOrgChart).Single()
+    End Function
+
+    Private Function Record(ByVal kind As String, ByVal l As Integer, ByVal t As Integer, ByVal r As Integer, ByVal b As Integer) As chartobjecttype
+        Dim o As New chartobjecttype
+        o.objtype = kind
+        o.accountID = globals.activeAccountID
+        o.arecID = -1
+        o.l_xs = l
+        o.t_ys = t
+        o.r_xf = r
+        o.b_yf = b
+        o.newflag = If(kind = "block", "9", "0")
+        o.delflag = "0"
+        Return o
+    End Function
+
+    ''' <summary>The texts of the parts of a block group.</summary>
+    Private Function BlockTexts(ByVal draw As BTIS.MetaDraw.MetaDraw, ByVal handle As Integer) As List(Of String)
+        Dim texts As New List(Of String)
+        draw.Current = handle
+        draw.ObjOpened = True
+        draw.ObjMove(5)
+        For i As Integer = 1 To draw.ObjCount(BTIS.MetaDraw.ObjHandle.hMetafile) + 8
+            If draw.ObjType = BTIS.MetaDraw.ObjectTypes.Text Then texts.Add(draw.Text)
+            draw.ObjMove(0)
+        Next
+        draw.ObjMove(13)
+        Return texts
+    End Function
+
+    <Fact>
+    Public Sub OpeningDrawsSavedBlocksAndLines()
+        Dim chart As frmOrgChart = OpenChart()
+        Dim draw As BTIS.MetaDraw.MetaDraw = chart.mDraw
+        Assert.Equal("Organization Chart: Acme", chart.Text)
+        For i As Integer = 0 To 3
+            draw.Current = globals.orec(i).monumber
+            Assert.Equal(CStr(i), draw.ObjTag)
+        Next
+        Assert.Contains("A. Lee", BlockTexts(draw, globals.orec(0).monumber))
+        draw.Current = globals.orec(2).monumber
+        Assert.Equal(Color.Black.ToArgb(), draw.LineColor.ToArgb())
+        draw.Current = globals.orec(3).monumber
+        Assert.False(draw.ObjVisible)
+        Assert.True(globals.orec(3).aobjnum2 > 0)
+        Assert.False(draw.ShowInvisible)
+        chart.ToolStripShowIL.PerformClick()
+        Assert.True(draw.ShowInvisible)
+        window.Close()
+    End Sub
+
+    Private Function NewBlock(ByVal lastName As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim b As frmNewBlock = DirectCast(f, frmNewBlock)
+                   b.txtFirstName.Text = "Cy"
+                   b.txtLastName.Text = lastName
+                   b.txtTitle.Text = "VP"
+                   b.cmdOK.PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub AddOrgBlockRefusesEmptyLastName()
+        Dim chart As frmOrgChart = OpenChart()
+        chart.ToolStripEditchart.PerformClick()
+        Using d As New Dialogs(NewBlock(""), Dialogs.Press(DialogResult.OK), NewBlock("Ray"))
+            chart.ToolStripOrgBlock.PerformClick()
+            Assert.Equal(4, globals.objrecs)
+            Assert.Equal("Org Block Add: You Must Enter a Last Name to Add an Org Block.", d.Shown(1))
+            chart.ToolStripOrgBlock.PerformClick()
+        End Using
+        Dim added As chartobjecttype = globals.orec(4)
+        Assert.Equal("block", added.objtype)
+        Assert.Equal(3, added.blockID)
+        Assert.Equal("Ray", added.lastname)
+        Assert.Equal(added.monumber, chart.mDraw.Current)
+        Assert.Contains("C. Ray", BlockTexts(chart.mDraw, added.monumber))
+        window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub DrawnLinesAreRecordedBetweenBlocks()
+        Dim chart As frmOrgChart = OpenChart()
+        Dim draw As BTIS.MetaDraw.MetaDraw = chart.mDraw
+        chart.ToolStripEditchart.PerformClick()
+        chart.ToolStripOrgLine.PerformClick()
+        Drag(draw, New Point(4000, 1000), New Point(4000, 3000))
+        Assert.Equal({"oline", "4000", "1000", "4000", "3000"},
+                     {globals.orec(4).objtype, CStr(globals.orec(4).l_xs), CStr(globals.orec(4).t_ys), CStr(globals.orec(4).r_xf), CStr(globals.orec(4).b_yf)})
+
+        chart.ToolStripILIne2.PerformClick()
+        Drag(draw, New Point(2000, 3200), New Point(2000, 1200))
+        Dim iline As chartobjecttype = globals.orec(5)
+        Assert.Equal({2, 1, 2}, {iline.startOrgBlk, iline.endOrgBlk, iline.ilinetype})
+        Assert.True(iline.aobjnum3 > 0 And iline.aobjnum4 > 0)
+
+        Using d As New Dialogs(Dialogs.Press(DialogResult.OK))
+            chart.ToolStripIline1.PerformClick()
+            Drag(draw, New Point(6000, 5000), New Point(2000, 1200))
+            Assert.Equal("OrgChart New Line: Influence Lines must begin in one Org Block and end in Another.", d.Shown.Single())
+        End Using
+        Assert.Equal(6, globals.objrecs)
+        window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub MovingBlockMovesItsLineAndDeleteTakesBoth()
+        Dim chart As frmOrgChart = OpenChart()
+        Dim draw As BTIS.MetaDraw.MetaDraw = chart.mDraw
+        chart.ToolStripEditchart.PerformClick()
+        Drag(draw, New Point(2000, 1100), New Point(2500, 1100))
+        Assert.Equal(1500, globals.orec(0).l_xs)
+        Assert.Equal(1700, globals.orec(3).l_xs)
+
+        ClickAt(draw, New Point(2000, 3100))
+        chart.ToolStripDelete.PerformClick()
+        Assert.Equal({"9", "0", "9"}, {globals.orec(1).delflag, globals.orec(2).delflag, globals.orec(3).delflag})
+        window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ExitEditSavesDiscardsOrStays()
+        Dim chart As frmOrgChart = OpenChart()
+        chart.ToolStripEditchart.PerformClick()
+        Using d As New Dialogs(NewBlock("Ray"), Dialogs.Press(DialogResult.Cancel), Dialogs.Press(DialogResult.No),
+                               NewBlock("Kim"), Dialogs.Press(DialogResult.Yes))
+            chart.ToolStripOrgBlock.PerformClick()
+            chart.ToolStripexitedit.PerformClick()
+            Assert.True(chart.ToolStripEdit.Visible)
+            chart.ToolStripexitedit.PerformClick()
+            Assert.False(chart.ToolStripEdit.Visible)
+            Assert.Equal(4, globals.objrecs)
+            chart.ToolStripEditchart.PerformClick()
+            chart.ToolStripOrgBlock.PerformClick()
+            chart.ToolStripexitedit.PerformClick()
+        End Using
+        Assert.Equal(5L, CountRows("SELECT COUNT(*) FROM chartObjects"))
+        Assert.Equal(1L, CountRows("SELECT COUNT(*) FROM accountRecords WHERE lastName = 'Kim'"))
+        window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ViewZoomCopyPrintAndClose()
+        Dim chart As frmOrgChart = OpenChart()
+        chart.ToolStripFull.PerformClick()
+        Assert.Equal(1.1, chart.mDraw.ZoomFactor, 3)
+        chart.ToolStripfit.PerformClick()
+        Assert.Equal(0.9, chart.mDraw.ZoomFactor, 3)
+
+        Clipboard.Clear()
+        chart.CopyToClipboardToolStripMenuItem.PerformClick()
+        Assert.True(Clipboard.ContainsImage())
+
+        Dim before As Integer = Directory.GetFiles(Path.GetTempPath(), "*.png").Length
+        Using d As New Dialogs(Dialogs.Press(DialogResult.OK))
+            chart.PrintToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal(before + 1, Directory.GetFiles(Path.GetTempPath(), "*.png").Length)
+
+        chart.ToolStripEditchart.PerformClick()
+        Using d As New Dialogs(Dialogs.Press(DialogResult.No), Dialogs.Press(DialogResult.Yes))
+            chart.CloseToolStripMenuItem.PerformClick()
+            Assert.False(chart.IsDisposed)
+            chart.CloseToolStripMenuItem.PerformClick()
+        End Using
+        Assert.True(chart.IsDisposed)
+        window.Close()
+    End Sub
+
+    <Fact>
+    Public Sub ClickOnBlockOpensItsContact()
+        Dim chart As frmOrgChart = OpenChart()
+        ClickAt(chart.mDraw, New Point(2000, 3100))
+        Dim contact As frmContactNew = window.MdiChildren.OfType(Of frmContactNew).Single()
+        Assert.Equal("Ng", contact.txtlname.Text)
+        Assert.Equal("Board", contact.chkc1.Text)
+        window.Close()
+    End Sub
+
+End Class
