@@ -127,6 +127,7 @@ Dim fch As frmOrgChart
 			fch = New frmOrgChart
 			fch.MdiParent = globals.SAMmain
 			globals.activeAccountID = globals.bootaccountID
+			globals.activeAccountName = globals.bootaccountName
 			fch.Show()
 		Else
 			sf = New frmSelectorNew

@@ -26,6 +26,7 @@
 '   click selects (Change 1), a drag moves what it selected (Change 3), dragging a grip resizes
 '   it or moves a line end (Change 4). EditFlags allow it: Move 8, Resize 32, EditParams 2.
 '   EventMask lets Change through by bits: 16 type 1, 32 types 2 and 11, 128 types 3 and 4.
+'   Selection grips show only while EditMode is not None.
 ' - A text object is as large as its text, from the top left corner it is given. Action 2 sends
 '   the Current object to the back, Action 4 one place back. AddObject with a single point adds
 '   nothing: it places the Current object (a picture just loaded) there.
@@ -1552,7 +1553,7 @@ Namespace BTIS.MetaDraw
             g.ResetTransform()
             g.DrawRectangle(Pens.Gray, origin.X, origin.Y, CSng(picWidthValue * s), CSng(picHeightValue * s))
             For Each o As DrawObject In topObjects
-                If o.Selected AndAlso (o.Visible OrElse showInvisibleValue) Then DrawGrips(g, o)
+                If o.Selected AndAlso editModeValue <> EditMode.None AndAlso (o.Visible OrElse showInvisibleValue) Then DrawGrips(g, o)
             Next
         End Sub
 

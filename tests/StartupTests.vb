@@ -32,6 +32,20 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub BootAccountOpensItsChartDirectly()
+        NewDataFolder()
+        globals.reg.password = "pw"
+        main.saveRegistration()
+        Execute("INSERT INTO environmentSetup VALUES (7, 'Acme', 0, 0, 0, 0)")
+        Using d As New Dialogs(Login("pw"))
+            Dim window As frmSAMmain = StartProgram()
+            Assert.Equal("Organization Chart: Acme", window.MdiChildren.Single().Text)
+            Assert.Equal(7, globals.activeAccountID)
+            window.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub HelpShowsHelpTextFromProgramFolder()
         NewDataFolder()
         Dim window As New frmSAMmain

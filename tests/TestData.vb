@@ -31,13 +31,14 @@ Public Module TestData
     End Sub
 
     ''' <summary>
-    ''' Opens the main window as Sub Main does; its Load runs the start-up dialogs, which the
-    ''' caller's Dialogs answer.
+    ''' Reads the set-up and opens the main window as Sub Main does; its Load runs the start-up
+    ''' dialogs, which the caller's Dialogs answer.
     ''' </summary>
     Public Function StartProgram() As frmSAMmain
         globals.SAMmain = New frmSAMmain
         globals.registrationform = New frmRegistration
         globals.bootaccountID = -1
+        main.getSetupData()
         globals.SAMmain.Show()
         Return globals.SAMmain
     End Function
@@ -51,11 +52,15 @@ Public Module TestData
     End Function
 
     Public Function CountRows(ByVal sql As String) As Long
+        Return CLng(Execute(sql))
+    End Function
+
+    Public Function Execute(ByVal sql As String) As Object
         Using con As New SQLiteConnection("Data Source=" & Path.Combine(globals.dataPath, "accman2.db3") & ";")
             con.Open()
             Using cmd As SQLiteCommand = con.CreateCommand()
                 cmd.CommandText = sql
-                Return CLng(cmd.ExecuteScalar())
+                Return cmd.ExecuteScalar()
             End Using
         End Using
     End Function
