@@ -182,6 +182,8 @@ Dim fch As frmOrgChart
 		Else
 			For Each c In Me.MdiChildren
 				If InStr(c.Text, "Account Selector") > 0 Then
+					' Select Account hides the selector, so it is shown again here.
+					c.Show()
 					c.Focus()
 					Exit Sub
 				End If

@@ -98,7 +98,7 @@ Public Class AccountTests
     End Sub
 
     <Fact>
-    Public Sub SelectOpensChartAndMenuRefusesAnotherSelector()
+    Public Sub SelectOpensChartAndMenuBringsSelectorBack()
         Dim sel As frmSelectorNew = OpenSelector("Acme", "Beta")
         sel.lstAccounts.SelectedIndex = 1
         sel.cmdSelect.PerformClick()
@@ -108,6 +108,11 @@ Public Class AccountTests
             window.MenuItemDevice1.PerformClick()
             Assert.Equal("Account Selector: Please close and save all open charts before selecting another account.", d.Shown.Single())
         End Using
+        Assert.False(sel.Visible)
+        window.MdiChildren.OfType(Of frmOrgChart).Single().Close()
+        window.MenuItemDevice1.PerformClick()
+        Assert.True(sel.Visible)
+        Assert.Single(window.MdiChildren)
         window.Close()
     End Sub
 
