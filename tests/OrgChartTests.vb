@@ -4,58 +4,6 @@
 ''' </summary>
 Public Class OrgChartTests
 
-    Private window As frmSAMmain
-
-    ''' <summary>
-    ''' Saves a chart of two blocks, Ann Lee over Bo Ng, joined by an org line and a one-way
-    ''' influence line, then opens it as a user does: start-up, selector, Select.
-    ''' </summary>
-    Private Function OpenChart() As frmOrgChart
-        NewDataFolder()
-        globals.reg.password = "pw"
-        main.saveRegistration()
-        Dim acc As New accountstype
-        acc.accountName = "Acme"
-        acc.com1 = "Board"
-        globals.activeAccountID = CInt(main.addNewAccount(acc))
-        ReDim globals.orec(10)
-        globals.orec(0) = Record("block", 1000, 1000, 2510, 1450)
-        globals.orec(0).blockID = 1
-        globals.orec(0).lastname = "Lee"
-        globals.orec(0).firstname = "Ann"
-        globals.orec(0).title = "CEO"
-        globals.orec(1) = Record("block", 1000, 3000, 2510, 3450)
-        globals.orec(1).blockID = 2
-        globals.orec(1).lastname = "Ng"
-        globals.orec(2) = Record("oline", 1700, 1450, 1700, 3000)
-        globals.orec(3) = Record("iline", 1200, 1200, 1200, 3200)
-        globals.orec(3).startOrgBlk = 1
-        globals.orec(3).endOrgBlk = 2
-        globals.orec(3).ilinetype = 1
-        globals.objrecs = 4
-        main.saveDBS()
-
-        Using d As New Dialogs(Login("pw"))
-            window = StartProgram()
-        End Using
-        DirectCast(window.MdiChildren.Single(), frmSelectorNew).cmdSelect.PerformClick()
-        Return window.MdiChildren.OfType(Of frmOrgChart).Single()
-    End Function
-
-    Private Function Record(ByVal kind As String, ByVal l As Integer, ByVal t As Integer, ByVal r As Integer, ByVal b As Integer) As chartobjecttype
-        Dim o As New chartobjecttype
-        o.objtype = kind
-        o.accountID = globals.activeAccountID
-        o.arecID = -1
-        o.l_xs = l
-        o.t_ys = t
-        o.r_xf = r
-        o.b_yf = b
-        o.newflag = If(kind = "block", "9", "0")
-        o.delflag = "0"
-        Return o
-    End Function
-
     ''' <summary>The texts of the parts of a block group.</summary>
     Private Function BlockTexts(ByVal draw As BTIS.MetaDraw.MetaDraw, ByVal handle As Integer) As List(Of String)
         Dim texts As New List(Of String)
@@ -88,7 +36,7 @@ Public Class OrgChartTests
         Assert.False(draw.ShowInvisible)
         chart.ToolStripShowIL.PerformClick()
         Assert.True(draw.ShowInvisible)
-        window.Close()
+        globals.SAMmain.Close()
     End Sub
 
     Private Function NewBlock(ByVal lastName As String) As Action(Of Form)
@@ -117,7 +65,7 @@ Public Class OrgChartTests
         Assert.Equal("Ray", added.lastname)
         Assert.Equal(added.monumber, chart.mDraw.Current)
         Assert.Contains("C. Ray", BlockTexts(chart.mDraw, added.monumber))
-        window.Close()
+        globals.SAMmain.Close()
     End Sub
 
     <Fact>
@@ -142,7 +90,7 @@ Public Class OrgChartTests
             Assert.Equal("OrgChart New Line: Influence Lines must begin in one Org Block and end in Another.", d.Shown.Single())
         End Using
         Assert.Equal(6, globals.objrecs)
-        window.Close()
+        globals.SAMmain.Close()
     End Sub
 
     <Fact>
@@ -157,7 +105,7 @@ Public Class OrgChartTests
         ClickAt(draw, New Point(2000, 3100))
         chart.ToolStripDelete.PerformClick()
         Assert.Equal({"9", "0", "9"}, {globals.orec(1).delflag, globals.orec(2).delflag, globals.orec(3).delflag})
-        window.Close()
+        globals.SAMmain.Close()
     End Sub
 
     <Fact>
@@ -178,7 +126,7 @@ Public Class OrgChartTests
         End Using
         Assert.Equal(5L, CountRows("SELECT COUNT(*) FROM chartObjects"))
         Assert.Equal(1L, CountRows("SELECT COUNT(*) FROM accountRecords WHERE lastName = 'Kim'"))
-        window.Close()
+        globals.SAMmain.Close()
     End Sub
 
     <Fact>
@@ -206,17 +154,17 @@ Public Class OrgChartTests
             chart.CloseToolStripMenuItem.PerformClick()
         End Using
         Assert.True(chart.IsDisposed)
-        window.Close()
+        globals.SAMmain.Close()
     End Sub
 
     <Fact>
     Public Sub ClickOnBlockOpensItsContact()
         Dim chart As frmOrgChart = OpenChart()
         ClickAt(chart.mDraw, New Point(2000, 3100))
-        Dim contact As frmContactNew = window.MdiChildren.OfType(Of frmContactNew).Single()
+        Dim contact As frmContactNew = globals.SAMmain.MdiChildren.OfType(Of frmContactNew).Single()
         Assert.Equal("Ng", contact.txtlname.Text)
         Assert.Equal("Board", contact.chkc1.Text)
-        window.Close()
+        globals.SAMmain.Close()
     End Sub
 
 End Class

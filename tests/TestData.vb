@@ -10,6 +10,10 @@ Public Module TestData
     Public ReadOnly BuildFolder As String = Path.GetDirectoryName(GetType(TestData).Assembly.Location)
 
     Public Function NewDataFolder(Optional ByVal withDatabase As Boolean = True) As String
+        ' Windows an earlier test left open would answer to this test's captions.
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
         Dim folder As String = Path.Combine(Path.GetTempPath(), "samtest-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(folder)
         globals.dataPath = folder
@@ -63,6 +67,56 @@ Public Module TestData
                 Return cmd.ExecuteScalar()
             End Using
         End Using
+    End Function
+
+    ''' <summary>
+    ''' Saves a chart of two blocks, Ann Lee over Bo Ng, joined by an org line and a one-way
+    ''' influence line, then opens it as a user does: start-up, selector, Select.
+    ''' </summary>
+    Public Function OpenChart() As frmOrgChart
+        NewDataFolder()
+        globals.reg.password = "pw"
+        main.saveRegistration()
+        Dim acc As New accountstype
+        acc.accountName = "Acme"
+        acc.com1 = "Board"
+        globals.activeAccountID = CInt(main.addNewAccount(acc))
+        ReDim globals.orec(10)
+        globals.orec(0) = Record("block", 1000, 1000, 2510, 1450)
+        globals.orec(0).blockID = 1
+        globals.orec(0).lastname = "Lee"
+        globals.orec(0).firstname = "Ann"
+        globals.orec(0).title = "CEO"
+        globals.orec(1) = Record("block", 1000, 3000, 2510, 3450)
+        globals.orec(1).blockID = 2
+        globals.orec(1).lastname = "Ng"
+        globals.orec(2) = Record("oline", 1700, 1450, 1700, 3000)
+        globals.orec(3) = Record("iline", 1200, 1200, 1200, 3200)
+        globals.orec(3).startOrgBlk = 1
+        globals.orec(3).endOrgBlk = 2
+        globals.orec(3).ilinetype = 1
+        globals.objrecs = 4
+        main.saveDBS()
+
+        Using d As New Dialogs(Login("pw"))
+            StartProgram()
+        End Using
+        DirectCast(globals.SAMmain.MdiChildren.Single(), frmSelectorNew).cmdSelect.PerformClick()
+        Return globals.SAMmain.MdiChildren.OfType(Of frmOrgChart).Single()
+    End Function
+
+    Private Function Record(ByVal kind As String, ByVal l As Integer, ByVal t As Integer, ByVal r As Integer, ByVal b As Integer) As chartobjecttype
+        Dim o As New chartobjecttype
+        o.objtype = kind
+        o.accountID = globals.activeAccountID
+        o.arecID = -1
+        o.l_xs = l
+        o.t_ys = t
+        o.r_xf = r
+        o.b_yf = b
+        o.newflag = If(kind = "block", "9", "0")
+        o.delflag = "0"
+        Return o
     End Function
 
 End Module
