@@ -331,6 +331,8 @@ Public Class frmContactNew
             frmds.secondaryDS = "No current Selection"
         End If
 
+        ' frmdsresults shows the contact from contactRec.
+        contactRec = myContactRecord
         If frmds.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             ' Questionnaire results reach the database only through Save, which then takes the

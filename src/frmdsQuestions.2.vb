@@ -55,7 +55,7 @@ Partial Public Class frmdsQuestions
         End Get
     End Property
 
-    Private Sub Label4_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Label4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label4.Click, Label7.Click, TabPage9.Click
 
     End Sub
 
@@ -215,7 +215,7 @@ Partial Public Class frmdsQuestions
 
     End Sub
 
-    Private Sub cmdCloseHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCloseHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCloseHelp.Click
         PanelHelp.Visible = False
     End Sub
 
@@ -339,6 +339,123 @@ Partial Public Class frmdsQuestions
 
     End Sub
 
+    Private Sub cmdtNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+     cmdt1Next.Click, cmdt2Next.Click, cmdt3Next.Click, cmdt4Next.Click, _
+     cmdt5Next.Click, cmdt6Next.Click, cmdt7Next.Click, cmdt8Next.Click
+        tc1.SelectedIndex = tc1.SelectedIndex + 1
+    End Sub
 
+    Private Sub cmdtPrev_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+     cmdt2Prev.Click, cmdt3Prev.Click, cmdt4Prev.Click, cmdt5Prev.Click, _
+     cmdt6Prev.Click, cmdt7Prev.Click, cmdt8Prev.Click, cmdt9Prev.Click
+        tc1.SelectedIndex = tc1.SelectedIndex - 1
+    End Sub
+
+    Private Sub chkfrYesNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+     chkfr2Yes0.Click, chkfr2Yes1.Click, chkfr2Yes2.Click, chkfr2Yes3.Click, chkfr2Yes4.Click, chkfr2Yes5.Click, _
+     chkfr2No0.Click, chkfr2No1.Click, chkfr2No2.Click, chkfr2No3.Click, chkfr2No4.Click, chkfr2No5.Click, _
+     chkfr3Yes0.Click, chkfr3Yes1.Click, chkfr3Yes2.Click, chkfr3Yes3.Click, chkfr3Yes4.Click, _
+     chkfr3No0.Click, chkfr3No1.Click, chkfr3No2.Click, chkfr3No3.Click, chkfr3No4.Click
+        'a Yes and its No exclude each other: clear the other box of the pair
+        Dim chk As CheckBox = sender
+        Dim other As String = Replace(chk.Name, "Yes", "No")
+        If other = chk.Name Then other = Replace(chk.Name, "No", "Yes")
+        If chk.Checked Then CType(chk.Parent.Controls(other), CheckBox).Checked = False
+    End Sub
+
+    Private Sub chkfrOne_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _
+     chkfr40.Click, chkfr41.Click, chkfr42.Click, chkfr43.Click, chkfr44.Click, chkfr45.Click, chkfr46.Click, _
+     chkfr50.Click, chkfr51.Click, chkfr52.Click, chkfr53.Click, chkfr54.Click, chkfr55.Click, chkfr56.Click, _
+     chkfr57.Click, chkfr58.Click, chkfr59.Click, chkfr510.Click, chkfr511.Click, chkfr512.Click, chkfr513.Click, _
+     chkfr70.Click, chkfr71.Click, chkfr72.Click, chkfr73.Click, chkfr74.Click
+        'one box per group: clothing, desk, work material, walls and car
+        For Each grp As CheckBox() In { _
+         New CheckBox() {chkfr40, chkfr41, chkfr42, chkfr43, chkfr44, chkfr45, chkfr46}, _
+         New CheckBox() {chkfr50, chkfr51, chkfr52, chkfr53}, _
+         New CheckBox() {chkfr54, chkfr55, chkfr56, chkfr57, chkfr58}, _
+         New CheckBox() {chkfr59, chkfr510, chkfr511, chkfr512, chkfr513}, _
+         New CheckBox() {chkfr70, chkfr71, chkfr72, chkfr73, chkfr74}}
+            If Array.IndexOf(grp, sender) >= 0 Then
+                For Each chk As CheckBox In grp
+                    If chk IsNot sender Then chk.Checked = False
+                Next
+            End If
+        Next
+    End Sub
+
+    Private Sub cmdt9Update_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdt9Update.Click
+        collector()
+        dsDetermine()
+        'offer the result; on Update show it as the new classifications
+        Dim frmres As New frmdsresults
+        updateflag = False
+        frmres.ShowDialog()
+        frmres.Dispose()
+        If updateflag Then
+            newPDS = styleP
+            newSDS = styleS
+            lblNewPDS.Text = styleP
+            lblNewSDS.Text = styleS
+            lblNewPDS.Visible = True
+            lblNewSDS.Visible = True
+        End If
+    End Sub
+
+    Private Sub cmdUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUpdate.Click
+        collector()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
+    End Sub
+
+    Private Sub cmdQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdQuit.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+    End Sub
+
+    ''' <summary>
+    ''' The styles each answer counts toward, by its dsData position as collector fills it
+    ''' (PB Power Boss, AC Achiever, AF Affiliator, MN Manipulator, AV Avoider). An empty entry
+    ''' counts toward none.
+    ''' </summary>
+    Dim dsStyles() As String = {"",
+        "PB AC", "AF AV", "AF MN", "AC AV",                     'Q1 line, staff; Q2 people, things
+        "AF AC", "AF", "AV PB", "AF", "MN", "AF AC",            'Q3 Yes: calls, appointments, delegates, listens, questions, shares
+        "AV", "AV", "", "PB", "", "MN AV",                      'Q3 No
+        "PB", "AF", "AC", "MN", "AV PB",                        'Q4 Yes: wait, warm, business like, inquisitive, sent someone
+        "", "", "", "", "",                                     'Q4 No
+        "AV", "PB", "AF", "AV", "AC", "AC", "MN",               'Q5 clothing
+        "AF", "AV", "PB", "MN",                                 'Q6 desk
+        "AC", "AF", "PB", "AV", "MN",                           'Q6 work material
+        "AV", "AF", "MN", "AC", "PB",                           'Q6 walls
+        "MN AV", "AV", "MN", "MN", "AC", "AC PB", "AF", "PB", "PB", "PB", 'Q7 approach
+        "AV", "AF", "PB", "AC", "MN",                           'Q8 car
+        "AF", "AC", "AF", "MN", "MN", "AV", "PB AC", "AF", "AV", "AC", "AF", "AV"} 'Q9 leisure
+
+    ''' <summary>
+    ''' Counts the checked answers in dsData toward the five styles and sets styleP and styleS to
+    ''' the highest and next highest. Only a style with a count above zero is named, so no answers
+    ''' give empty strings; equal counts go to the style earlier in the contact's list order.
+    ''' </summary>
+    Sub dsDetermine()
+        Dim codes() As String = {"PB", "AC", "AF", "MN", "AV"}
+        Dim names() As String = {cPB, cAC, cAF, cMN, cAV}
+        Dim score(4) As Short
+        Dim x, s As Short
+        Dim p As Short = -1
+        Dim b As Short = -1
+        For x = 1 To 74
+            For s = 0 To 4
+                If dsData(x) <> 0 And InStr(dsStyles(x), codes(s)) > 0 Then score(s) += 1
+            Next
+        Next
+        For s = 0 To 4
+            If score(s) > 0 And (p < 0 OrElse score(s) > score(p)) Then
+                b = p
+                p = s
+            ElseIf score(s) > 0 And (b < 0 OrElse score(s) > score(b)) Then
+                b = s
+            End If
+        Next
+        styleP = If(p < 0, "", names(p))
+        styleS = If(b < 0, "", names(b))
+    End Sub
 
 End Class

@@ -34,10 +34,12 @@ Friend Class frmdsresults
 	End Sub
 	
 	Private Sub frmdsresults_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
+        'the frame drawn round the offered styles lies under their labels
+        Shape1.SendToBack()
         lblA.Text = "Based on questionnaire results, " & "the following Decision Style determination is offered:"
-        lblContact.Text = "Contact Name: " & Trim(crec((crecIndex)).firstname) & " " & Trim(crec(crecIndex).lastname)
-        lblcurpri.Text = Trim(crec(crecIndex).dSPri)
-        lblcurbu.Text = Trim(crec(crecIndex).dSBU)
+        lblContact.Text = "Contact Name: " & Trim(contactRec.firstname) & " " & Trim(contactRec.lastname)
+        lblcurpri.Text = Trim(contactRec.dSPri)
+        lblcurbu.Text = Trim(contactRec.dSBU)
         ' Labels are prefixed only when a backup exists. A primary on its own shows bare.
         If Len(lblcurbu.Text) > 0 Then
             lblcurpri.Text = "Primary: " & lblcurpri.Text
