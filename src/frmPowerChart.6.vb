@@ -205,6 +205,7 @@ Partial Public Class frmPowerChart
         mDrawPC.ObjTag = j
         '
         orec(j).objtype = "lorec"
+        orec(j).accountID = activeAccountID
         orec(j).blockID = 0 ' (block ID number)
         orec(j).monumber = mDrawPC.Current
         lr = mDrawPC.ObjLeft

@@ -29,8 +29,7 @@ Partial Public Class frmPowerChart
         lin(3).arrowsets = 0
         lin(3).revarrow = False
         ' In the one-state chart each type present gets one forward arrow set and none is
-        ' reversed. Blank is tested as a single space " ". Start pairs not listed here, such as T
-        ' with PP, leave lins at 0.
+        ' reversed. Blank is tested as a single space " ".
         If linetype = 1 Then
             ' These are plain Ifs, not ElseIf, so every test runs. The conditions do not overlap,
             ' and each case writes every slot from 1 to lins, so the matching case alone decides
@@ -70,7 +69,7 @@ Partial Public Class frmPowerChart
 
             End If
 
-            c = (startdsP = "PP" And startdsS = "T")
+            c = (startdsP = "PP" And startdsS = "T") Or (startdsP = "T" And startdsS = "PP")
             If c Then
 
                 lins = 2
@@ -81,7 +80,7 @@ Partial Public Class frmPowerChart
             End If
 
 
-            c = (startdsP = "PP" And startdsS = "P")
+            c = (startdsP = "PP" And startdsS = "P") Or (startdsP = "P" And startdsS = "PP")
             If c Then
                 lins = 2
                 lin(1).Type = "PP"
@@ -428,6 +427,26 @@ Partial Public Class frmPowerChart
                     lin(2).revarrow = True
                 End If
 
+                c = (enddsP = "T" And enddsS = "PP") Or (enddsP = "PP" And enddsS = "T")
+                If c Then
+                    lins = 2
+                    lin(1).Type = "PP"
+                    lin(1).arrowsets = 2
+                    lin(2).Type = "T"
+                    lin(2).arrowsets = 1
+                    lin(2).revarrow = True
+                End If
+
+                c = (enddsP = "P" And enddsS = "PP") Or (enddsP = "PP" And enddsS = "P")
+                If c Then
+                    lins = 2
+                    lin(1).Type = "PP"
+                    lin(1).arrowsets = 2
+                    lin(2).Type = "P"
+                    lin(2).arrowsets = 1
+                    lin(2).revarrow = True
+                End If
+
                 c = (enddsP = " ")
                 If c Then
                     lins = 1
@@ -517,9 +536,8 @@ Partial Public Class frmPowerChart
             End If
 
 
-            ' Only the order P then PP is tested here. A start of PP then P matches no two-state
-            ' branch and leaves lins at 0.
-            c = (startdsP = "P" And startdsS = "PP")
+            ' Start P/PP in either order.
+            c = (startdsP = "P" And startdsS = "PP") Or (startdsP = "PP" And startdsS = "P")
             If c Then
 
                 c = (enddsP = "PP" And (enddsS = "PP" Or enddsS = " "))
