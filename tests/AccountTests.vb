@@ -45,6 +45,10 @@ Public Class AccountTests
         Assert.Equal("Board", globals.accountsX(globals.accountsIndex).com1)
         main.loadAccounts()
         Assert.Equal("Beta", globals.accountsX(1).accountName)
+        ' A selector opened again from the menu has the active account chosen.
+        chart.Close()
+        window.MenuItemDevice1.PerformClick()
+        Assert.Equal("Beta", window.MdiChildren.OfType(Of frmSelectorNew).Single().lstAccounts.SelectedItem.ToString())
         window.Close()
     End Sub
 
