@@ -194,16 +194,13 @@ Namespace BTIS.MetaDraw
         Public ReadOnly Property Y As Integer
     End Class
 
+    ''' <summary>Where the hotspot of the hit object was clicked, as for HitObject.</summary>
     Public Class HotSpotEventArgs
-        Inherits EventArgs
+        Inherits HitObjectEventArgs
 
         Public Sub New(ByVal pageX As Integer, ByVal pageY As Integer)
-            X = pageX
-            Y = pageY
+            MyBase.New(pageX, pageY)
         End Sub
-
-        Public ReadOnly Property X As Integer
-        Public ReadOnly Property Y As Integer
     End Class
 
     Public Class MetaDraw

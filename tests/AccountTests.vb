@@ -17,9 +17,7 @@ Public Class AccountTests
     Private Function OpenSelector(ByVal ParamArray names() As String) As frmSelectorNew
         NewDataFolder()
         For Each n As String In names
-            Dim acc As New accountstype
-            acc.accountName = n
-            main.addNewAccount(acc)
+            AddAccount(n)
         Next
         globals.reg.password = "pw"
         main.saveRegistration()

@@ -4,17 +4,11 @@
 ''' </summary>
 Public Class OrgChartTests
 
-    ''' <summary>The texts of the parts of a block group.</summary>
+    ''' <summary>The texts of a block group and of what is drawn after it.</summary>
     Private Function BlockTexts(ByVal draw As BTIS.MetaDraw.MetaDraw, ByVal handle As Integer) As List(Of String)
         Dim texts As New List(Of String)
         draw.Current = handle
-        draw.ObjOpened = True
-        draw.ObjMove(5)
-        For i As Integer = 1 To draw.ObjCount(BTIS.MetaDraw.ObjHandle.hMetafile) + 8
-            If draw.ObjType = BTIS.MetaDraw.ObjectTypes.Text Then texts.Add(draw.Text)
-            draw.ObjMove(0)
-        Next
-        draw.ObjMove(13)
+        Walk(draw, texts)
         Return texts
     End Function
 

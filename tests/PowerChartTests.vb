@@ -46,12 +46,7 @@ Public Class PowerChartTests
     ''' </summary>
     Private Function NewForm() As frmPowerChart
         NewDataFolder()
-        Dim acc As New accountstype
-        acc.accountName = "Acme"
-        acc.com1 = "Board"
-        acc.com2 = ""
-        acc.com3 = ""
-        main.addNewAccount(acc)
+        AddAccount("Acme", "Board")
         main.loadAccounts()
         globals.accountsIndex = 0
         globals.activeAccountID = CInt(globals.accountsX(0).accountID)
@@ -81,29 +76,6 @@ Public Class PowerChartTests
         Return -1
     End Function
 
-    ''' <summary>
-    ''' Walks the drawing from the Current object on, into groups, collecting each text and
-    ''' counting the pictures.
-    ''' </summary>
-    Private Function Walk(ByVal md As BTIS.MetaDraw.MetaDraw, ByVal texts As List(Of String)) As Integer
-        Dim pictures As Integer = 0
-        Dim last As Integer
-        Do
-            If md.ObjType = BTIS.MetaDraw.ObjectTypes.Text Then texts.Add(md.Text)
-            If md.ObjType = BTIS.MetaDraw.ObjectTypes.Picture Then pictures += 1
-            If md.ObjType = BTIS.MetaDraw.ObjectTypes.Group Then
-                last = md.Current
-                md.ObjOpened = True
-                md.ObjMove(5)
-                If md.Current <> last Then pictures += Walk(md, texts)
-                md.Current = last
-                md.ObjOpened = False
-            End If
-            last = md.Current
-            md.ObjMove(0)
-        Loop Until md.Current = last
-        Return pictures
-    End Function
 
     <Fact>
     Public Sub NewpcBuildsAndSavesAChartOfEveryLinkedContact()

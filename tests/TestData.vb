@@ -55,6 +55,38 @@ Public Module TestData
                End Sub
     End Function
 
+    ''' <summary>Adds an account through the program's addNewAccount and returns its ID.</summary>
+    Public Function AddAccount(ByVal name As String, Optional ByVal com1 As String = "") As Long
+        Dim acc As New accountstype
+        acc.accountName = name
+        acc.com1 = com1
+        Return main.addNewAccount(acc)
+    End Function
+
+    ''' <summary>
+    ''' Walks the drawing from the Current object on, into groups, collecting each text and
+    ''' counting the pictures.
+    ''' </summary>
+    Public Function Walk(ByVal md As BTIS.MetaDraw.MetaDraw, ByVal texts As List(Of String)) As Integer
+        Dim pictures As Integer = 0
+        Dim last As Integer
+        Do
+            If md.ObjType = BTIS.MetaDraw.ObjectTypes.Text Then texts.Add(md.Text)
+            If md.ObjType = BTIS.MetaDraw.ObjectTypes.Picture Then pictures += 1
+            If md.ObjType = BTIS.MetaDraw.ObjectTypes.Group Then
+                last = md.Current
+                md.ObjOpened = True
+                md.ObjMove(5)
+                If md.Current <> last Then pictures += Walk(md, texts)
+                md.Current = last
+                md.ObjOpened = False
+            End If
+            last = md.Current
+            md.ObjMove(0)
+        Loop Until md.Current = last
+        Return pictures
+    End Function
+
     Public Function CountRows(ByVal sql As String) As Long
         Return CLng(Execute(sql))
     End Function
@@ -77,10 +109,7 @@ Public Module TestData
         NewDataFolder()
         globals.reg.password = "pw"
         main.saveRegistration()
-        Dim acc As New accountstype
-        acc.accountName = "Acme"
-        acc.com1 = "Board"
-        globals.activeAccountID = CInt(main.addNewAccount(acc))
+        globals.activeAccountID = CInt(AddAccount("Acme", "Board"))
         ReDim globals.orec(10)
         globals.orec(0) = Record("block", 1000, 1000, 2510, 1450)
         globals.orec(0).blockID = 1
