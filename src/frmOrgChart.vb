@@ -500,6 +500,7 @@ Public Class frmOrgChart
         Dim msg1 As String
         Dim icon As Short
         If frmnb.ShowDialog() = DialogResult.Cancel Then
+            mDraw.EventMask = 8 + 16 + 32 + 128 + 256
             Exit Sub
         End If
 
@@ -511,6 +512,7 @@ Public Class frmOrgChart
             icon = 48
             title = "Org Block Add"
             retcd = MsgBox(msg1, icon, title)
+            mDraw.EventMask = 8 + 16 + 32 + 128 + 256
             Exit Sub
         End If
         Dim mobjnum, ochartrec As Short
@@ -523,6 +525,7 @@ Public Class frmOrgChart
             icon = 16
             title = "Org Block Add"
             retcd = MsgBox(msg1, icon, title)
+            mDraw.EventMask = 8 + 16 + 32 + 128 + 256
             Exit Sub
         End If
         styleP = ""
@@ -1642,6 +1645,8 @@ Public Class frmOrgChart
                     lblobjtag.Text = mDraw.ObjTag
                     ' Arrowheads cannot be selected alone; they are rebuilt with their line.
                     If mDraw.ObjTag = "arrow" Then mDraw.ObjSelected = False
+                    ' An object with no tag, such as the legend, has no record to move.
+                    If mDraw.ObjTag = "" Then mDraw.ObjSelected = False
                     If mDraw.ObjTag = "background" Then
                         mDraw.ObjSelected = True
                         Application.DoEvents()

@@ -103,6 +103,31 @@ Public Class OrgChartTests
     End Sub
 
     <Fact>
+    Public Sub DraggingTheLegendInEditModeMovesNothing()
+        Dim chart As frmOrgChart = OpenChart()
+        Dim legend As New Point(300, 5760)
+        chart.ToolStripEditchart.PerformClick()
+        Drag(chart.mDraw, legend, New Point(3000, 2000))
+        Assert.Equal("", chart.mDraw.ObjTag)
+        Assert.True(chart.mDraw.ObjGetBounds().Contains(legend))
+        Assert.False(chart.IsDisposed)
+        globals.SAMmain.Close()
+    End Sub
+
+    <Fact>
+    Public Sub BlockMovedAfterCancelledAddIsSaved()
+        Dim chart As frmOrgChart = OpenChart()
+        chart.ToolStripEditchart.PerformClick()
+        Using d As New Dialogs(Dialogs.Press(DialogResult.Cancel), Dialogs.Press(DialogResult.Yes))
+            chart.ToolStripOrgBlock.PerformClick()
+            Drag(chart.mDraw, New Point(2000, 1100), New Point(2500, 1100))
+            chart.ToolStripexitedit.PerformClick()
+        End Using
+        Assert.Equal(1500L, CountRows("SELECT lxs FROM chartObjects WHERE blockID = 1"))
+        globals.SAMmain.Close()
+    End Sub
+
+    <Fact>
     Public Sub ExitEditSavesDiscardsOrStays()
         Dim chart As frmOrgChart = OpenChart()
         chart.ToolStripEditchart.PerformClick()
