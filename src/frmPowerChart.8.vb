@@ -179,6 +179,8 @@ Partial Public Class frmPowerChart
                     If mDrawPC.ObjTag = "background" Then
                         mDrawPC.ObjSelected = False
                     End If
+                    ' An untagged object, such as a legend shape, has no record to move.
+                    If mDrawPC.ObjTag = "" Then mDrawPC.ObjSelected = False
                     Select Case mDrawPC.ObjType
                         Case 1
                             mDrawPC.EditFlags = (EditFlags.EditParams)
@@ -493,8 +495,9 @@ Partial Public Class frmPowerChart
         If response = MsgBoxResult.No Then
             Exit Sub
         Else
-            prepPowerChart()
-            newpc()
+            If prepPowerChart() = True Then
+                newpc()
+            End If
         End If
     End Sub
 

@@ -191,6 +191,39 @@ Public Class PowerChartTests
     End Sub
 
     <Fact>
+    Public Sub OptimizeWithTooFewContactsOnlyTellsTheUser()
+        Dim frm As frmPowerChart = NewForm()
+        Chart(0)
+        Using d As New Dialogs(Dialogs.Press(DialogResult.OK), Dialogs.Press(DialogResult.Yes), Dialogs.Press(DialogResult.OK))
+            frm.Show()
+            frm.ToolStripMainOptimize.PerformClick()
+            Assert.Equal(3, d.Shown.Count)
+            Assert.Equal("Power Chart Information: Not enough contacts exists to build a Power Chart", d.Shown(2))
+        End Using
+        Assert.True(frm.Visible)
+        frm.Close()
+    End Sub
+
+    <Fact>
+    Public Sub LegendRectangleStaysAndLocationBoxMovesInEditMode()
+        Dim frm As frmPowerChart = NewForm()
+        globals.accountsX(0).com3 = "Legal"
+        Chart(3, 1, 2, 1, 3)
+        frm.prepPowerChart()
+        frm.newpc()
+        frm.ToolStripEditPC.PerformClick()
+        Drag(frm.mDrawPC, New Point(7400, 5480), New Point(5000, 3000))
+        Assert.Equal("", frm.mDrawPC.ObjTag)
+        Assert.Equal(7400, frm.mDrawPC.ObjLeft)
+
+        frm.mDrawPC.AddObject(BTIS.MetaDraw.ObjectTypes.Rectangle, 1000, 1000, 2000, 2000)
+        frm.newLocRec()
+        Dim box As Integer = Array.FindIndex(globals.orec, Function(o) o.objtype = "lorec")
+        Drag(frm.mDrawPC, New Point(1000, 1500), New Point(1500, 1500))
+        Assert.Equal(1500, globals.orec(box).l_xs)
+    End Sub
+
+    <Fact>
     Public Sub NodecheckCountsLinesAtEitherEnd()
         Dim frm As frmPowerChart = NewForm()
         Chart(4, 1, 2, 3, 1, 1, 2)
