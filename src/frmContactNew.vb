@@ -281,11 +281,10 @@ Public Class frmContactNew
             Dim ti, tc, ta As String
             Cursor.Current = Cursors.WaitCursor
             ta = noteCard.noteTitle
-            ' Title and content are stored with each apostrophe doubled, so O'Neil is held as
-            ' O''Neil.
-            noteCards(indx).title = ta.Replace("'", "''")
+            ' Title and content are kept as typed; saveNoteCards passes them as parameters.
+            noteCards(indx).title = ta
             tc = noteCard.noteContent
-            noteCards(indx).content = tc.Replace("'", "''")
+            noteCards(indx).content = tc
             noteCards(indx).delflag = "0"
             noteCards(indx).newflag = "0"
             ti = Trim(noteCard.noteTitle)

@@ -69,6 +69,28 @@ Public Class ContactTests
     End Sub
 
     <Fact>
+    Public Sub EditedNoteCardKeepsApostrophesAsTyped()
+        Dim contact As frmContactNew = OpenContact()
+        Dim reopened As String = ""
+        Using d As New Dialogs(Card(Nothing, "New"), Card("O'Neil referral", "Met via Pat O'Neil"), Card(Nothing, "Met via Pat O'Neil"),
+                               Sub(f)
+                                   reopened = DirectCast(f, frmNoteCard).txtTitle.Text & "|" & DirectCast(f, frmNoteCard).txtNote.Text
+                                   f.DialogResult = DialogResult.Cancel
+                               End Sub)
+            contact.cmdNew.PerformClick()
+            For i As Integer = 1 To 3
+                contact.lstnotes.SelectedIndex = 0
+                contact.cmdOpen.PerformClick()
+            Next
+        End Using
+        Assert.Equal("O'Neil referral", contact.lstnotes.Items(0).ToString())
+        Assert.Equal("O'Neil referral|Met via Pat O'Neil", reopened)
+        main.getNoteCards(CInt(Execute("SELECT arecID FROM noteCards")), globals.activeAccountID)
+        Assert.Equal("O'Neil referral|Met via Pat O'Neil", globals.noteCards(0).title & "|" & globals.noteCards(0).content)
+        globals.SAMmain.Close()
+    End Sub
+
+    <Fact>
     Public Sub NewNoteCardIsRefusedWhenStackIsFull()
         Dim chart As frmOrgChart = OpenChart()
         Dim contact As frmContactNew = OpenContact(chart)
