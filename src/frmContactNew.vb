@@ -222,7 +222,7 @@ Public Class frmContactNew
                 If noteCards(i).delflag <> "9" Then lstnotes.Items.Add(New myList(noteCards(i).title, i))
             Next i
             Dim k As Short
-            For k = 0 To ncRecs - 1
+            For k = 0 To lstnotes.Items.Count - 1
                 If ti = lstnotes.Items(k).name Then
                     lstnotes.SelectedIndex = k
                     Exit For
@@ -252,6 +252,9 @@ Public Class frmContactNew
                 If response = MsgBoxResult.Yes Then
                     noteCards(indx).delflag = "9"
                     saveNoteCards(myContactRecord.arecID, myContactRecord.accountID)
+                    ' getNoteCards leaves the count as it was when no card is left, so it is reset
+                    ' first, as Load does.
+                    ncRecs = 0
                     getNoteCards(myContactRecord.arecID, myContactRecord.accountID)
                     lstnotes.Items.Clear()
                     For i = 0 To ncRecs - 1
@@ -294,7 +297,7 @@ Public Class frmContactNew
                 If noteCards(i).delflag <> "9" Then lstnotes.Items.Add(New myList(noteCards(i).title, i))
             Next i
             Dim k As Integer
-            For k = 0 To ncRecs - 1
+            For k = 0 To lstnotes.Items.Count - 1
                 If ti = lstnotes.Items(k).name Then
                     lstnotes.SelectedIndex = k
                     Exit For

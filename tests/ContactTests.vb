@@ -53,7 +53,7 @@ Public Class ContactTests
     Public Sub NoteCardsAreAddedEditedCopiedAndDeleted()
         Dim contact As frmContactNew = OpenContact()
         Using d As New Dialogs(Card(Nothing, "Likes golf"), Card("Golf", "Plays on Fridays"),
-                               Dialogs.Press(DialogResult.No), Dialogs.Press(DialogResult.Yes))
+                               Dialogs.Press(DialogResult.No), Dialogs.Press(DialogResult.Yes), Card(Nothing, "Again"))
             contact.cmdNew.PerformClick()
             Assert.Equal("Note Card  1", contact.lstnotes.Items(0).ToString())
             contact.cmdOpen.PerformClick()
@@ -62,9 +62,12 @@ Public Class ContactTests
             contact.cmddelete.PerformClick()
             Assert.Equal(1, contact.lstnotes.Items.Count)
             contact.cmddelete.PerformClick()
+            Assert.Equal(0, contact.lstnotes.Items.Count)
+            Assert.Equal(0L, CountRows("SELECT COUNT(*) FROM noteCards"))
+            ' With the last card deleted, a new card is numbered as the first again.
+            contact.cmdNew.PerformClick()
         End Using
-        Assert.Equal(0, contact.lstnotes.Items.Count)
-        Assert.Equal(0L, CountRows("SELECT COUNT(*) FROM noteCards"))
+        Assert.Equal("Note Card  1", contact.lstnotes.Items(0).ToString())
         globals.SAMmain.Close()
     End Sub
 
