@@ -1416,12 +1416,12 @@ Public Class frmOrgChart
         orec(objrec).b_yf = mDrawPC.ObjBottom
 
         Dim br As Rectangle
-        x1 = mDrawPC.ObjTop
-        y1 = mDrawPC.ObjLeft
+        x1 = mDrawPC.ObjLeft
+        y1 = mDrawPC.ObjTop
         x2 = mDrawPC.ObjRight
         y2 = mDrawPC.ObjBottom
 
-        br = New Rectangle(x1, y1, x2 - y1, x1 - y2)
+        br = New Rectangle(x1, y1, x2 - x1, y2 - y1)
         mDrawPC.Current = orec(objrec).aobjnum1
         mDrawPC.ObjSetBounds(br)
 
@@ -1433,12 +1433,12 @@ Public Class frmOrgChart
 
 
         idex = 1
-        pt = CType(mDraw.ObjGetParams(1, idex), System.Drawing.Point)
+        pt = CType(mDraw.ObjGetParams(1, idex), System.Drawing.Point())(0)
 
         xf = pt.X
         yf = pt.Y
         idex = 1
-        pt = CType(mDraw.ObjGetParams(0, idex), System.Drawing.Point)
+        pt = CType(mDraw.ObjGetParams(0, idex), System.Drawing.Point())(0)
 
         xs = pt.X
         ys = pt.Y
@@ -1664,7 +1664,7 @@ Public Class frmOrgChart
                         If linetype_Renamed = 1 Then
                             mDraw.Action(2)
                             mDraw.LineWidth = 2
-                            mDraw.LineColor = System.Drawing.Color.FromName(CStr(RGB(0, 0, 0)))
+                            mDraw.LineColor = System.Drawing.Color.FromName("black")
                             mDraw.LineStyle = 0
                         End If
                         If linetype_Renamed = 2 Then

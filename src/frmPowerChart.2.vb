@@ -242,8 +242,7 @@ Partial Public Class frmPowerChart
     ''' </summary>
     Function InOrgblock(ByRef x As Short, ByRef Y As Short) As Short
         Dim p As Integer, recfind As Boolean
-        ' This scans indices 1 through objrecs, while prepPowerChart scans 0 through objrecs - 1.
-        For p = 1 To objrecs
+        For p = 0 To objrecs - 1
             If orec(p).objtype = "block" And (orec(p).delflag <> "9") Then 'see if the active block is in an ORG block
                 recfind = (x >= orec(p).l_xs And Y >= orec(p).t_ys And x <= orec(p).r_xf And Y <= orec(p).b_yf)
                 If recfind = True Then

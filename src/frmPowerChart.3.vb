@@ -67,7 +67,7 @@ Partial Public Class frmPowerChart
             .Current = ObjHandle.hPolyLine
             .FontSize = 10
             .FontName = "Arial"
-            .LineColor = Drawing.Color.FromName(RGB(0, 0, 0))
+            .LineColor = Drawing.Color.FromName("black")
         End With
 
 

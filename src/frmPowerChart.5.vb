@@ -91,7 +91,7 @@ Partial Public Class frmPowerChart
 		Next rx
 		' Input lines loop
 		For xi = 0 To objrecs - 1
-			If orec(xi).objtype = "iline" Then
+			If orec(xi).objtype = "iline" And orec(xi).delflag <> "9" Then
 				' find starting line point relate to a page chart space
 				For rx = 1 To 7
 					For cx = 1 To 5
@@ -351,8 +351,7 @@ Partial Public Class frmPowerChart
             If yf > ys Then
                 yf = yf - s
                 ys = ys + s
-            End If
-            If yf < ys Then
+            ElseIf yf < ys Then
                 yf = yf + s
                 ys = ys - s
             End If

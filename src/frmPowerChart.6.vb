@@ -86,7 +86,7 @@ Partial Public Class frmPowerChart
         '
         ' draw iline
         For i = 0 To objrecs - 1
-            If orec(i).objtype = "iline" Then
+            If orec(i).objtype = "iline" And orec(i).delflag <> "9" Then
                 ' Only nodes already placed in prec are searched. An endpoint whose block was
                 ' skipped or has no node keeps zero coordinates from the ReDim.
                 For j = 0 To precs - 1
@@ -249,14 +249,13 @@ Partial Public Class frmPowerChart
                 lr = mDrawPC.ObjLeft
                 rr = mDrawPC.ObjRight
                 br = mDrawPC.ObjBottom
-                ' The label keeps its width and height and moves to the rectangle's top-left
-                ' corner, without the 50/40 offset used when it was placed. Current is left on the
-                ' label.
+                ' The label keeps its width and height and moves with the rectangle, 50/40 in from
+                ' its top-left corner as when it was placed. Current is left on the label.
                 mDrawPC.Current = orec(j).aobjnum1
                 With Me.mDrawPC.ObjGetBounds
                     wr = .Width
                     hr = .Height
-                    rect = New Rectangle(lr, tr, wr, hr)
+                    rect = New Rectangle(lr + 50, tr + 40, wr, hr)
                 End With
                 Me.mDrawPC.ObjSetBounds(rect)
         End Select

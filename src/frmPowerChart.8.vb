@@ -201,7 +201,7 @@ Partial Public Class frmPowerChart
                             .FillStyle = 1
                             .LineStyle = 1
                             .LineWidth = 1
-                            .LineColor = System.Drawing.Color.FromName(RGB(0, 0, 0))
+                            .LineColor = System.Drawing.Color.FromName("black")
                             .BackStyle = 0
                         End With
                     End If
@@ -257,6 +257,7 @@ Partial Public Class frmPowerChart
                     style = MsgBoxStyle.Exclamation
                     title = "Delete Chart Object"
                     response = MsgBox(msg, style, title)
+                    Exit Sub
                 End If
                 If removeObj(mDrawPC.Current) = 0 Then Exit Sub
         End Select
@@ -351,8 +352,8 @@ Partial Public Class frmPowerChart
         ppleft = mDrawPC.ObjLeft
         pproght = mDrawPC.ObjRight
         ppbot = mDrawPC.ObjBottom
-        template = New Rectangle(pptop + 50, ppleft + 40, pptop + 50, ppleft + 40)
         mDrawPC.Current = orec(objrec).aobjnum1
+        template = New Rectangle(ppleft + 50, pptop + 40, mDrawPC.ObjGetBounds.Width, mDrawPC.ObjGetBounds.Height)
         mDrawPC.ObjSetBounds(template, 0)
     End Sub
     Public Sub nodecheck()
@@ -415,7 +416,7 @@ Partial Public Class frmPowerChart
             .FillStyle = 1
             .LineStyle = 1
             .LineWidth = 2
-            .LineColor = System.Drawing.Color.FromName(RGB(0, 0, 0))
+            .LineColor = System.Drawing.Color.FromName("black")
             .BackStyle = 0
         End With
     End Sub

@@ -224,6 +224,41 @@ Public Class PowerChartTests
     End Sub
 
     <Fact>
+    Public Sub DeleteWithNothingSelectedOnlyWarns()
+        Dim frm As frmPowerChart = NewForm()
+        Chart(3, 1, 2, 1, 3)
+        frm.prepPowerChart()
+        frm.newpc()
+        frm.ToolStripEditPC.PerformClick()
+        frm.mDrawPC.AddObject(BTIS.MetaDraw.ObjectTypes.Rectangle, 1000, 1000, 2000, 2000)
+        frm.newLocRec()
+        Dim box As Integer = Array.FindIndex(globals.orec, Function(o) o.objtype = "lorec")
+        frm.mDrawPC.Current = globals.orec(box).monumber
+        frm.mDrawPC.ObjSelected = False
+        Using d As New Dialogs(Dialogs.Press(DialogResult.OK))
+            frm.ToolStripEditDelLocBox.PerformClick()
+            Assert.Equal({"Delete Chart Object: No objects are currently selected"}, d.Shown)
+        End Using
+        Assert.NotEqual("9", globals.orec(box).delflag)
+    End Sub
+
+    <Fact>
+    Public Sub DeletedInfluenceLineIsNeitherRedrawnNorOptimized()
+        Dim frm As frmPowerChart = NewForm()
+        Chart(3, 1, 2, 1, 3)
+        frm.prepPowerChart()
+        frm.newpc()
+        globals.orec(5).delflag = "9"
+        frm.prepPowerChart()
+        frm.drawExistingPchart()
+        Assert.Empty(LineTypes(1, 3))
+        frm.prepPowerChart()
+        frm.newpc()
+        Assert.Empty(LineTypes(1, 3))
+        Assert.NotEmpty(LineTypes(1, 2))
+    End Sub
+
+    <Fact>
     Public Sub NodecheckCountsLinesAtEitherEnd()
         Dim frm As frmPowerChart = NewForm()
         Chart(4, 1, 2, 3, 1, 1, 2)
