@@ -109,10 +109,10 @@ Dim fch As frmOrgChart
 						End
 					End If
 				End If
-				If pass = "ADMIN_PASSWORD_PLACEHOLDER" Then
-					globals.reg.fname = "ssm"
-					globals.reg.lname = "admin"
-				End If
+			End If
+			If pass = "ADMIN_PASSWORD_PLACEHOLDER" Then
+				globals.reg.fname = "ssm"
+				globals.reg.lname = "admin"
 			End If
 			reg.Dispose()
 		End If

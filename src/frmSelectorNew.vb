@@ -92,6 +92,7 @@ Public Class frmSelectorNew
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
         Dim f2 As New frmAccountSetup
         If f2.ShowDialog = Windows.Forms.DialogResult.Cancel Then
+            f2.Dispose()
             Exit Sub
         End If
         Dim acct As String = Trim(f2.newAccount)
@@ -196,15 +197,18 @@ Public Class frmSelectorNew
         accountsX(indx2).status = ""
 
         ' Open chart windows for the current account are closed before the new account's chart
-        ' opens.
+        ' opens. Exit For follows each Close because closing a form changes Application.OpenForms
+        ' during the loop; only one window of each kind is open.
         For Each oForm As Form In Application.OpenForms
             If InStr(oForm.Text, "Organization Chart") > 0 Then
                 oForm.Close()
+                Exit For
             End If
         Next oForm
         For Each oForm As Form In Application.OpenForms
             If InStr(oForm.Text, "Power Chart") > 0 Then
                 oForm.Close()
+                Exit For
             End If
         Next oForm
 
@@ -241,7 +245,7 @@ Public Class frmSelectorNew
 
         Dim oldName As String = accountsX(indx).accountName
 
-        If f2.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If f2.ShowDialog = Windows.Forms.DialogResult.Cancel Then f2.Dispose() : Exit Sub
         accountsX(indx).accountName = Trim(f2.newAccount)
         accountsX(indx).com1 = Trim(f2.com1)
         accountsX(indx).com2 = Trim(f2.com2)

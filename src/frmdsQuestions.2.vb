@@ -115,6 +115,8 @@ Partial Public Class frmdsQuestions
                 Else
                     dscol = ""
                 End If
+            Else
+                dscol = ""
             End If
         Loop
         Dim x As Short = 0

@@ -324,6 +324,7 @@ Module main
         ' With no objects the load still counts as a success. orec keeps its earlier size and
         ' objrecs stays 0.
         If objcount < 1 Then
+            myConnection.Close()
             getDBS = True : Exit Function
         End If
         ' orec gets indices 0 to objcount, one slot more than the rows. getchartobjrec keeps the
@@ -384,6 +385,7 @@ Module main
 
 
         Loop
+        myReader.Close()
         objrecs = x
 
         '     define contact name
@@ -409,6 +411,7 @@ Module main
                     st = Convert.ToString(myReader("title"))
                     orec(x).title = st.Replace("''", "'")
                 Loop
+                myReader.Close()
 
             End If
         Next x
@@ -468,6 +471,7 @@ Module main
         myCommand.Dispose()
 
         If labelIndex < 1 Then
+            myConnection.Close()
             getNoteCards = True
             Cursor.Current = Cursors.Default
             Exit Function
@@ -721,6 +725,7 @@ Module main
                               "wasn't saved. Error."
                         title = "Database Error"
                         ans = MsgBox(msg, MsgBoxStyle.OkOnly Or MsgBoxStyle.Critical, title)
+                        myConnection.Close()
                         saveDBS = False : Exit Function
                     Else
                         orec(x).arecID = cnt
@@ -843,7 +848,7 @@ Module main
         Dim r As Short
         PCMade = False
 
-        For r = 1 To objrecs
+        For r = 0 To objrecs - 1
             ' True when any object checked has both pcmidX and pcmidY above 0.
             If orec(r).pcmidX > 0 And orec(r).pcmidY > 0 Then PCMade = True : Exit Function
         Next r
@@ -869,7 +874,7 @@ Module main
         ' go through all items
         ' sort by gap
         lastItm = crecs - 1
-        gap = lastItm \ 2
+        gap = crecs \ 2
         Do While gap > 0
             bnd = lastItm - gap
             Do ' until bnd<= 0

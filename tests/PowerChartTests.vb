@@ -271,6 +271,17 @@ Public Class PowerChartTests
     End Sub
 
     <Fact>
+    Public Sub TwoContactsAreSortedAndBothPlaced()
+        ' Block 2 has a line to itself as well, so it leads.
+        Dim frm As frmPowerChart = NewForm()
+        Chart(2, 1, 2, 2, 2)
+        frm.prepPowerChart()
+        frm.newpc()
+        Assert.Equal(2, globals.connectcount(0).blockID)
+        Assert.Equal(New Short() {1, 2}, PageCells())
+    End Sub
+
+    <Fact>
     Public Sub MakehubnodelistListsHubNeighboursAndNodeHubs()
         Dim frm As frmPowerChart = NewForm()
         Chart(5, 1, 2, 1, 3, 2, 4, 2, 1)

@@ -93,6 +93,12 @@ Public Class QuestionnaireTests
             Click(f.cmdQuit)
             Assert.Equal(DialogResult.Cancel, f.DialogResult)
         End Using
+        ' Text after the last semicolon, here a space, is not read and ends the loading.
+        Using f As New frmdsQuestions
+            f.dsDataLoad = saved & " "
+            f.Show()
+            Assert.True(f.optfr1A1.Checked And f.chkfr2No5.Checked And f.chkfr512.Checked)
+        End Using
     End Sub
 
     <Fact>
