@@ -147,27 +147,27 @@ Public Class frmOrgChart
 
                 NewBlock()
             Case 1
-                ' Toolbar handlers set linetype_Renamed and EditMode 11 just before calling, so
+                ' Toolbar handlers set newLineType and EditMode 11 just before calling, so
                 ' this normally switches to line drawing (EditMode 1). Index 2 pairs with line
                 ' type 3 and index 3 with type 2.
-                If mDraw.EditMode <> 1 And linetype_Renamed = 1 Then
+                If mDraw.EditMode <> 1 And newLineType = 1 Then
                     mDraw.EditMode = 1
-                    linetype_Renamed = 1
+                    newLineType = 1
                 Else
                     mDraw.EditMode = 11  'itemdialog
                 End If
 
             Case 2
-                If mDraw.EditMode <> 1 And linetype_Renamed = 3 Then
+                If mDraw.EditMode <> 1 And newLineType = 3 Then
                     mDraw.EditMode = 1
-                    linetype_Renamed = 3
+                    newLineType = 3
                 Else
                     mDraw.EditMode = 11  'itemdialog
                 End If
             Case 3
-                If mDraw.EditMode <> 1 And linetype_Renamed = 2 Then
+                If mDraw.EditMode <> 1 And newLineType = 2 Then
                     mDraw.EditMode = 1
-                    linetype_Renamed = 2
+                    newLineType = 2
                 Else
                     mDraw.EditMode = 11  'itemdialog
                 End If
@@ -194,7 +194,7 @@ Public Class frmOrgChart
                     If opmode = 1 Then
                         OrgEditFlag = True
                     End If
-                    linetype_Renamed = 0
+                    newLineType = 0
 
                 End If
                 '-----------------------------------
@@ -205,7 +205,7 @@ Public Class frmOrgChart
                     ' No discards edits: records are reloaded from the database and the chart is
                     ' redrawn from them.
                     rtn = getDBS()
-                    linetype_Renamed = 0
+                    newLineType = 0
                     mDraw.EditMode = 0
                     mDraw.PicWidth = 0
                     mDraw.PicHeight = 0
@@ -357,7 +357,7 @@ Public Class frmOrgChart
         objecthit = False
         ReDim orec(300)
         ReDim crec(100)
-        linetype_Renamed = 0
+        newLineType = 0
         If Not getDBS() Then  'load DB cols into orec crec and oprc 
         End If
         drawOchart()
@@ -1659,20 +1659,20 @@ Public Class frmOrgChart
             Case 2
                 If mDraw.Current > 5 Then
                     If mDraw.ObjType = 1 Then 'line object
-                        ' Styles follow linetype_Renamed: 1 is a black org line of width 2, while
+                        ' Styles follow newLineType: 1 is a black org line of width 2, while
                         ' 2 and 3 are red influence lines of width 1.
-                        If linetype_Renamed = 1 Then
+                        If newLineType = 1 Then
                             mDraw.Action(2)
                             mDraw.LineWidth = 2
                             mDraw.LineColor = System.Drawing.Color.FromName("black")
                             mDraw.LineStyle = 0
                         End If
-                        If linetype_Renamed = 2 Then
+                        If newLineType = 2 Then
                             mDraw.LineColor = System.Drawing.Color.FromName("Red")
                             mDraw.LineWidth = 1
                             mDraw.LineStyle = 0
                         End If
-                        If linetype_Renamed = 3 Then
+                        If newLineType = 3 Then
                             mDraw.LineColor = System.Drawing.Color.FromName("Red")
                             mDraw.LineWidth = 1
                             mDraw.LineStyle = 0
@@ -1684,20 +1684,20 @@ Public Class frmOrgChart
             Case 11 'object created
                 If mDraw.Current > 5 Then 'Not toolbox or grid absent
                     If mDraw.ObjType = 1 Then 'line object
-                        ' linetype_Renamed picks what NewLine makes: 1 org line, 2 one-way, 3
+                        ' newLineType picks what NewLine makes: 1 org line, 2 one-way, 3
                         ' two-way influence line.
                         mDraw.EditMode = 11  'itemdialog
-                        If linetype_Renamed = 1 Then
+                        If newLineType = 1 Then
                             NewLine(1) 'new line type 1 (Org Line)
                             lblobjtag.Text = mDraw.ObjTag
 
                         End If
 
-                        If linetype_Renamed = 2 Then
+                        If newLineType = 2 Then
                             NewLine(2) 'iline 1-way 
                             lblobjtag.Text = mDraw.ObjTag
                         End If
-                        If linetype_Renamed = 3 Then
+                        If newLineType = 3 Then
                             NewLine(3)
                             lblobjtag.Text = mDraw.ObjTag
 
@@ -1777,14 +1777,14 @@ Public Class frmOrgChart
         mDraw.EditMode = 11
         mDraw.EventMask = 16416
         Dim i As Integer = 2
-        linetype_Renamed = 3
+        newLineType = 3
         cmdNewOrgObj(i)
     End Sub
 
     Private Sub ToolStripOrgLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripOrgLine.Click
         mDraw.EditMode = 11
         mDraw.EventMask = 16416
-        linetype_Renamed = 1
+        newLineType = 1
         Dim i As Integer = 1
         cmdNewOrgObj(i)
     End Sub
@@ -1793,7 +1793,7 @@ Public Class frmOrgChart
         mDraw.EditMode = 11
         mDraw.EventMask = 16416
         Dim i As Integer = 3
-        linetype_Renamed = 2
+        newLineType = 2
         cmdNewOrgObj(i)
     End Sub
 

@@ -15,13 +15,13 @@ Partial Public Class frmSAMmain
 	Private components As System.ComponentModel.IContainer
 
 	Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
-	Friend WithEvents MenuItemFile2 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItemQuit As System.Windows.Forms.MenuItem
 	Friend WithEvents MenuItemFile As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItemDevice As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItemDevice1 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItemAccount As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItemSelectAccount As System.Windows.Forms.MenuItem
 	Friend WithEvents MenuItemHelp As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItemHelp1 As System.Windows.Forms.MenuItem
-	Friend WithEvents MenuItemHelp2 As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItemShowHelp As System.Windows.Forms.MenuItem
+	Friend WithEvents MenuItemAbout As System.Windows.Forms.MenuItem
 	'NOTE: The following procedure is required by the Windows Form Designer
 	'It can be modified using the Windows Form Designer.  
 	'Do not modify it using the code editor.
@@ -30,55 +30,55 @@ Partial Public Class frmSAMmain
 		Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSAMmain))
 		Me.MainMenu1 = New System.Windows.Forms.MainMenu(Me.components)
 		Me.MenuItemFile = New System.Windows.Forms.MenuItem
-		Me.MenuItemFile2 = New System.Windows.Forms.MenuItem
-		Me.MenuItemDevice = New System.Windows.Forms.MenuItem
-		Me.MenuItemDevice1 = New System.Windows.Forms.MenuItem
+		Me.MenuItemQuit = New System.Windows.Forms.MenuItem
+		Me.MenuItemAccount = New System.Windows.Forms.MenuItem
+		Me.MenuItemSelectAccount = New System.Windows.Forms.MenuItem
 		Me.MenuItemHelp = New System.Windows.Forms.MenuItem
-		Me.MenuItemHelp1 = New System.Windows.Forms.MenuItem
-		Me.MenuItemHelp2 = New System.Windows.Forms.MenuItem
+		Me.MenuItemShowHelp = New System.Windows.Forms.MenuItem
+		Me.MenuItemAbout = New System.Windows.Forms.MenuItem
 		Me.SuspendLayout()
 		'
 		'MainMenu1
 		'
-		Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItemFile, Me.MenuItemDevice, Me.MenuItemHelp})
+		Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItemFile, Me.MenuItemAccount, Me.MenuItemHelp})
 		'
 		'MenuItemFile
 		'
 		Me.MenuItemFile.Index = 0
-		Me.MenuItemFile.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItemFile2})
+		Me.MenuItemFile.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItemQuit})
 		Me.MenuItemFile.Text = "File"
 		'
-		'MenuItemFile2
+		'MenuItemQuit
 		'
-		Me.MenuItemFile2.Index = 0
-		Me.MenuItemFile2.Text = "Quit"
+		Me.MenuItemQuit.Index = 0
+		Me.MenuItemQuit.Text = "Quit"
 		'
-		'MenuItemDevice
+		'MenuItemAccount
 		'
-		Me.MenuItemDevice.Index = 1
-		Me.MenuItemDevice.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItemDevice1})
-		Me.MenuItemDevice.Text = "Account"
+		Me.MenuItemAccount.Index = 1
+		Me.MenuItemAccount.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItemSelectAccount})
+		Me.MenuItemAccount.Text = "Account"
 		'
-		'MenuItemDevice1
+		'MenuItemSelectAccount
 		'
-		Me.MenuItemDevice1.Index = 0
-		Me.MenuItemDevice1.Text = "Select Account"
+		Me.MenuItemSelectAccount.Index = 0
+		Me.MenuItemSelectAccount.Text = "Select Account"
 		'
 		'MenuItemHelp
 		'
 		Me.MenuItemHelp.Index = 2
-		Me.MenuItemHelp.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItemHelp1, Me.MenuItemHelp2})
+		Me.MenuItemHelp.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItemShowHelp, Me.MenuItemAbout})
 		Me.MenuItemHelp.Text = "Help"
 		'
-		'MenuItemHelp1
+		'MenuItemShowHelp
 		'
-		Me.MenuItemHelp1.Index = 0
-		Me.MenuItemHelp1.Text = "Help"
+		Me.MenuItemShowHelp.Index = 0
+		Me.MenuItemShowHelp.Text = "Help"
 		'
-		'MenuItemHelp2
+		'MenuItemAbout
 		'
-		Me.MenuItemHelp2.Index = 1
-		Me.MenuItemHelp2.Text = "About"
+		Me.MenuItemAbout.Index = 1
+		Me.MenuItemAbout.Text = "About"
 		'
 		'frmSAMmain
 		'

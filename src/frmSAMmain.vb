@@ -17,13 +17,13 @@ Partial Public Class frmSAMmain
 	''' window. Any failure or Cancel calls End, which stops the process at once without running the
 	''' remaining steps.
 	''' </summary>
-	Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+	Private Sub frmSAMmain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 Dim bSubmitRegistration As Boolean
 Dim msg As String
 Dim title As String
 Dim resp As Short
 Dim ptLoc As System.Drawing.Point
-Dim reg As frmSAMIntro
+Dim intro As frmSAMIntro
 Dim pass As String
 Dim success As Boolean
 Dim sf As frmSelectorNew
@@ -84,27 +84,27 @@ Dim fch As frmOrgChart
 
 	'------------get password
 		If Not bSubmitRegistration Then
-			reg = New SAM.frmSAMIntro
-			reg.greeting = "Hello " & globals.reg.fname & " " & globals.reg.lname
+			intro = New SAM.frmSAMIntro
+			intro.greeting = "Hello " & globals.reg.fname & " " & globals.reg.lname
 			' The user gets three password attempts. Cancel at any prompt, or a third wrong entry,
 			' ends the program.
-			If reg.ShowDialog() = DialogResult.Cancel Then
+			If intro.ShowDialog() = DialogResult.Cancel Then
 				End
 			End If
-			pass = reg.password
+			pass = intro.password
 			If Not main.checkPassword(pass) Then
 				' Cleared so the dialog does not reopen with the rejected entry.
-				reg.password = ""
-				If reg.ShowDialog() = DialogResult.Cancel Then
+				intro.password = ""
+				If intro.ShowDialog() = DialogResult.Cancel Then
 					End
 				End If
-				pass = reg.password
+				pass = intro.password
 				If Not main.checkPassword(pass) Then
-					reg.password = ""
-					If reg.ShowDialog() = DialogResult.Cancel Then
+					intro.password = ""
+					If intro.ShowDialog() = DialogResult.Cancel Then
 						End
 					End If
-					pass = reg.password
+					pass = intro.password
 					If Not main.checkPassword(pass) Then
 						End
 					End If
@@ -114,7 +114,7 @@ Dim fch As frmOrgChart
 				globals.reg.fname = "ssm"
 				globals.reg.lname = "admin"
 			End If
-			reg.Dispose()
+			intro.Dispose()
 		End If
 
 	'--connect to main db
@@ -147,7 +147,7 @@ Dim fch As frmOrgChart
 
 	End Sub
 
-	Private Sub MenuItemFile2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemFile2.Click
+	Private Sub MenuItemQuit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemQuit.Click
 		' End runs after Close whatever the closing handlers decide.
 		Me.Close()
 		End
@@ -157,7 +157,7 @@ Dim fch As frmOrgChart
 	''' Only one Account Selector is allowed, and none while a form with "Chart" in its caption is
 	''' open. Both checks match captions, so renaming those forms changes this behaviour.
 	''' </summary>
-	Private Sub MenuItemDevice1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemDevice1.Click
+	Private Sub MenuItemSelectAccount_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemSelectAccount.Click
 	Dim f As frmSelectorNew
 	Dim c As Form
 	Dim msg As String
@@ -200,7 +200,7 @@ Dim fch As frmOrgChart
 
 	End Sub
 
-	Private Sub MenuItemHelp2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemHelp2.Click
+	Private Sub MenuItemAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemAbout.Click
 	Dim f As frmabout
 	Dim c As Form
 		f = New SAM.frmabout
@@ -221,7 +221,7 @@ Dim fch As frmOrgChart
 	Private Sub MenuItemFile3_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 	End Sub
 
-	Private Sub MenuItemHelp1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemHelp1.Click
+	Private Sub MenuItemShowHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItemShowHelp.Click
 	Dim f As Form
 	Dim h As frmHelp
 	Dim s As String
@@ -248,7 +248,7 @@ Dim fch As frmOrgChart
 		h.Show()
 	End Sub
 
-	Private Sub MenuItemDevice_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemDevice.Click
+	Private Sub MenuItemAccount_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItemAccount.Click
 
 	End Sub
 

@@ -107,7 +107,6 @@ Public Class frmSelectorNew
             Dim msgstyle As Short
             Dim caption As String
             caption = "Create Account Error"
-            msgstyle = MsgBoxStyle.OkOnly & MsgBoxStyle.Information & MsgBoxStyle.OkOnly
             msgstyle = MsgBoxStyle.Information
             message = "Account name is empty.  Please enter an account name to create a new account."
             Dim response As Short
@@ -181,8 +180,6 @@ Public Class frmSelectorNew
             ' a one-element array.
             indx2 = accountsX.Length
         Catch ex As Exception
-            Dim xxx As accountstype
-            xxx = Nothing
         End Try
         ' ReDim Preserve grows the array by one and keeps existing rows. If Length is 3, the upper
         ' bound becomes 3 and the new account lands at index 3.
@@ -228,7 +225,6 @@ Public Class frmSelectorNew
             Dim msgstyle As Short
             Dim caption As String
             message = "No Account is currently Selected"
-            msgstyle = MsgBoxStyle.OkCancel & MsgBoxStyle.Exclamation & MsgBoxStyle.OkOnly
             msgstyle = MsgBoxStyle.Exclamation
             caption = "Edit Account"
             Dim response As Short
@@ -306,7 +302,6 @@ Public Class frmSelectorNew
 
 
             message = "No Account is currently Selected"
-            msgstyle = MsgBoxStyle.OkCancel & MsgBoxStyle.Exclamation & MsgBoxStyle.OkOnly
             msgstyle = MsgBoxStyle.Exclamation
             caption = "Delete Account"
 

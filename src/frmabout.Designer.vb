@@ -16,14 +16,14 @@ Partial Class frmabout
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents lbli As System.Windows.Forms.Label
-    Friend WithEvents lbll As System.Windows.Forms.Label
-    Friend WithEvents lblv As System.Windows.Forms.Label
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents lblCopyright As System.Windows.Forms.Label
+    Friend WithEvents lblVersion As System.Windows.Forms.Label
     Friend WithEvents lblUserDataPath As System.Windows.Forms.Label
     Friend WithEvents ShapeContainer1 As Microsoft.VisualBasic.PowerPacks.ShapeContainer
     Friend WithEvents RectangleShape1 As Microsoft.VisualBasic.PowerPacks.RectangleShape
     Friend WithEvents cmdReset As System.Windows.Forms.Button
-    Friend WithEvents lbldp As System.Windows.Forms.Label
+    Friend WithEvents lblProgramPath As System.Windows.Forms.Label
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -31,52 +31,52 @@ Partial Class frmabout
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmabout))
-        Me.lbli = New System.Windows.Forms.Label
-        Me.lbll = New System.Windows.Forms.Label
-        Me.lblv = New System.Windows.Forms.Label
-        Me.lbldp = New System.Windows.Forms.Label
+        Me.lblTitle = New System.Windows.Forms.Label
+        Me.lblCopyright = New System.Windows.Forms.Label
+        Me.lblVersion = New System.Windows.Forms.Label
+        Me.lblProgramPath = New System.Windows.Forms.Label
         Me.lblUserDataPath = New System.Windows.Forms.Label
         Me.ShapeContainer1 = New Microsoft.VisualBasic.PowerPacks.ShapeContainer
         Me.RectangleShape1 = New Microsoft.VisualBasic.PowerPacks.RectangleShape
         Me.cmdReset = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
-        'lbli
+        'lblTitle
         '
-        Me.lbli.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbli.ForeColor = System.Drawing.Color.DimGray
-        Me.lbli.Location = New System.Drawing.Point(68, 16)
-        Me.lbli.Name = "lbli"
-        Me.lbli.Size = New System.Drawing.Size(440, 39)
-        Me.lbli.TabIndex = 3
-        Me.lbli.Text = "Information"
+        Me.lblTitle.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTitle.ForeColor = System.Drawing.Color.DimGray
+        Me.lblTitle.Location = New System.Drawing.Point(68, 16)
+        Me.lblTitle.Name = "lblTitle"
+        Me.lblTitle.Size = New System.Drawing.Size(440, 39)
+        Me.lblTitle.TabIndex = 3
+        Me.lblTitle.Text = "Information"
         '
-        'lbll
+        'lblCopyright
         '
-        Me.lbll.ForeColor = System.Drawing.Color.DimGray
-        Me.lbll.Location = New System.Drawing.Point(68, 182)
-        Me.lbll.Name = "lbll"
-        Me.lbll.Size = New System.Drawing.Size(459, 44)
-        Me.lbll.TabIndex = 4
-        Me.lbll.Text = "Legal"
+        Me.lblCopyright.ForeColor = System.Drawing.Color.DimGray
+        Me.lblCopyright.Location = New System.Drawing.Point(68, 182)
+        Me.lblCopyright.Name = "lblCopyright"
+        Me.lblCopyright.Size = New System.Drawing.Size(459, 44)
+        Me.lblCopyright.TabIndex = 4
+        Me.lblCopyright.Text = "Legal"
         '
-        'lblv
+        'lblVersion
         '
-        Me.lblv.ForeColor = System.Drawing.Color.Black
-        Me.lblv.Location = New System.Drawing.Point(68, 63)
-        Me.lblv.Name = "lblv"
-        Me.lblv.Size = New System.Drawing.Size(440, 16)
-        Me.lblv.TabIndex = 5
-        Me.lblv.Text = "Version"
+        Me.lblVersion.ForeColor = System.Drawing.Color.Black
+        Me.lblVersion.Location = New System.Drawing.Point(68, 63)
+        Me.lblVersion.Name = "lblVersion"
+        Me.lblVersion.Size = New System.Drawing.Size(440, 16)
+        Me.lblVersion.TabIndex = 5
+        Me.lblVersion.Text = "Version"
         '
-        'lbldp
+        'lblProgramPath
         '
-        Me.lbldp.ForeColor = System.Drawing.Color.Black
-        Me.lbldp.Location = New System.Drawing.Point(68, 88)
-        Me.lbldp.Name = "lbldp"
-        Me.lbldp.Size = New System.Drawing.Size(459, 42)
-        Me.lbldp.TabIndex = 6
-        Me.lbldp.Text = "Program Install Path:"
+        Me.lblProgramPath.ForeColor = System.Drawing.Color.Black
+        Me.lblProgramPath.Location = New System.Drawing.Point(68, 88)
+        Me.lblProgramPath.Name = "lblProgramPath"
+        Me.lblProgramPath.Size = New System.Drawing.Size(459, 42)
+        Me.lblProgramPath.TabIndex = 6
+        Me.lblProgramPath.Text = "Program Install Path:"
         '
         'lblUserDataPath
         '
@@ -124,10 +124,10 @@ Partial Class frmabout
         Me.ClientSize = New System.Drawing.Size(565, 266)
         Me.Controls.Add(Me.cmdReset)
         Me.Controls.Add(Me.lblUserDataPath)
-        Me.Controls.Add(Me.lbldp)
-        Me.Controls.Add(Me.lblv)
-        Me.Controls.Add(Me.lbll)
-        Me.Controls.Add(Me.lbli)
+        Me.Controls.Add(Me.lblProgramPath)
+        Me.Controls.Add(Me.lblVersion)
+        Me.Controls.Add(Me.lblCopyright)
+        Me.Controls.Add(Me.lblTitle)
         Me.Controls.Add(Me.ShapeContainer1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)

@@ -6,32 +6,32 @@ Public Class frmabout
     Private Sub frmabout_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim s As String
         s = "Strategic Sales Manager(tm)   "
-        lbli.Text = s
+        lblTitle.Text = s
 
         s = "Current Version: 1.03   November 8, 2011"
-        lblv.Text = s
+        lblVersion.Text = s
 
-        lbldp.Text = "Program Install Path: " & appPath
+        lblProgramPath.Text = "Program Install Path: " & appPath
         lblUserDataPath.Text = "Database Install Path: " & dataPath
 
         s = "Strategic Sales Manager(tm) (c)RaldeLio 2011" & vbCrLf
         s = s & "All rights reserved. " & vbCrLf
         s = s & "Strategic Sales Manager is provided for use under License Grant " & vbCrLf
-        lbll.Text = s
+        lblCopyright.Text = s
 
     End Sub
 
-    Private Sub lbll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbll.Click
+    Private Sub lblCopyright_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblCopyright.Click
     End Sub
 
 
-    Private Sub lblv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblv.Click
+    Private Sub lblVersion_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblVersion.Click
     End Sub
 
-    Private Sub lbldp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbldp.Click
+    Private Sub lblProgramPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblProgramPath.Click
     End Sub
 
-    Private Sub lblUserInstallPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblUserDataPath.Click
+    Private Sub lblUserDataPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblUserDataPath.Click
 
     End Sub
 

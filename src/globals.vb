@@ -197,7 +197,7 @@ Public Module globals
     Public opmode As String
     Public ilines As Short
     Public chrtscale As String
-    Public linetype_Renamed As Short
+    Public newLineType As Short
     Public movemode As String
     Public OrgEditFlag As Boolean
     Public comm1 As String

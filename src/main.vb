@@ -276,8 +276,6 @@ Module main
     ''' early exit.
     ''' </summary>
     Public Function getDBS() As Boolean
-        Dim connectstr As String
-        Dim sts As Boolean
         Dim datName As String
         Dim sql As String
         Dim myCommand As New SQLiteCommand
@@ -285,14 +283,9 @@ Module main
         Dim myConnection As SQLiteConnection
         Dim myReader As SQLiteDataReader
 
-        Dim contact As New contactRecType
         Dim x As Integer
         Dim objcount As Integer
         Dim st As String
-        Dim idx As Integer
-        Dim org As New chartobjecttype
-        Dim ocount As Integer
-        Dim label As New chartlabeltype
         Cursor.Current = Cursors.WaitCursor
 
         crecs = 0
@@ -427,16 +420,12 @@ Module main
     ''' </summary>
     Public Function getNoteCards(ByVal acRec As Integer, ByVal acID As Integer) As Boolean
 
-        Dim connectstr As String
-        Dim sts As Boolean
         Dim datName As String
         Dim sql As String
         Dim myCommand As New SQLiteCommand
         Dim mycmd1 As New SQLiteCommand
         Dim myConnection As SQLiteConnection
         Dim myReader As SQLiteDataReader
-        Dim lineType As String
-        Dim lt As String
         Cursor.Current = Cursors.WaitCursor
         getNoteCards = False
 
@@ -458,10 +447,7 @@ Module main
             Cursor.Current = Cursors.Default
             Exit Function
         End Try
-        Dim ncitem As Integer
         Dim x As Integer
-        Dim ucount As Integer
-        Dim idx As Integer
         Dim labelIndex As Integer
 
         sql = "SELECT COUNT(*) FROM noteCards WHERE " & "arecID = " & Str(acRec) & " AND accountID = " & Str(acID) & ";"
@@ -487,7 +473,6 @@ Module main
         Dim tt As String
         Dim nc As String
         Dim et As String
-        Dim en As String
         Do While myReader.Read
             noteCards(x).arecID = Convert.ToInt32(myReader("arecID"))
             noteCards(x).accountID = Convert.ToInt32(myReader("accountID"))
@@ -517,15 +502,12 @@ Module main
     ''' are removed by not being inserted again.
     ''' </summary>
     Public Function saveNoteCards(ByVal acRec As Integer, ByVal acID As Integer) As Boolean
-        Dim connectstr As String
-        Dim sts As Boolean
         Dim datName As String
         Dim sql As String
         Dim myCommand As New SQLiteCommand
         Dim mycmd1 As New SQLiteCommand
         Dim myConnection As SQLiteConnection
         Dim x As Integer
-        Dim idx As Integer
         Dim rtn As Integer
         Cursor.Current = Cursors.WaitCursor
         saveNoteCards = False    ' initialize to failure
@@ -647,20 +629,14 @@ Module main
     ''' object.
     ''' </summary>
     Public Function saveDBS() As Boolean
-        Dim sts As Boolean
         Dim datName As String
         Dim sql As String
         Dim myCommand As New SQLiteCommand
         Dim myConnection As SQLiteConnection
         Dim contact As New contactRecType
-        Dim encq As String
-        Dim idx As Long
         Dim cnt As Long
         Dim x As Integer
-        Dim org As New chartobjecttype
-        Dim ocount As Integer
         Dim rtn As Integer
-        Dim label As New chartlabeltype
         Dim msg As String
         Dim ans As Integer
 
@@ -785,7 +761,6 @@ Module main
     Public Function getobjnum() As Short
         Dim nextblk As Short
         Dim xtblk As Short
-        Dim rec As Integer
         Dim r As Short
         nextblk = 0
         Do While (1)
@@ -829,7 +804,7 @@ Module main
     ''' <summary>
     ''' Reports the number held in Err at the time of the call, then clears Err.
     ''' </summary>
-    Public Sub printchart(ByRef ctype_Renamed As String)
+    Public Sub printchart(ByRef chartType As String)
         Dim msg As String
         Dim ans As Short
 
@@ -866,7 +841,6 @@ Module main
         Dim temp As connectcounttype
         Dim gap As Short
         Dim nxtItm As Short
-        Dim sw As Boolean
         Dim bnd As Short
         Dim lastItm As Short
         Dim i As Short
@@ -1076,7 +1050,6 @@ Module main
         Dim i As Short
         Dim x As Short
         Dim j As Short
-        Dim nxtnum As Short
         Dim stop_at As Short
         Dim k As Short
         Dim next_blid As Short
@@ -1211,12 +1184,10 @@ Module main
     Public Function loadregistration() As Boolean
         Dim datName As String
         Dim regCount As Integer
-        Dim sql As String
         Dim myCommand As SQLiteCommand
         Dim mycmd1 As SQLiteCommand
         Dim myConnection As SQLiteConnection
         Dim myReader As SQLiteDataReader
-        Dim arr() As String
 
         loadregistration = False
         Cursor.Current = Cursors.WaitCursor
@@ -1355,7 +1326,6 @@ Module main
     Public Function loadAccounts() As Integer
         Dim datName As String
         Dim acctCount As Integer
-        Dim sql As String
         Dim myCommand As New SQLiteCommand
         Dim mycmd1 As New SQLiteCommand
         Dim myConnection As SQLiteConnection
@@ -1435,7 +1405,6 @@ Module main
         ReDim accountsX(acctCount - 1)
 
         Dim x As Short
-        x = accountsX.Length
 
         mycmd1 = myConnection.CreateCommand()
         mycmd1.CommandText = "SELECT * FROM accounts;"
@@ -1588,12 +1557,10 @@ Module main
     Public Function getSetupData() As Boolean
 
         Dim datName As String
-        Dim sql As String
         Dim myCommand As SQLiteCommand
         Dim mycmd1 As SQLiteCommand
         Dim myConnection As SQLiteConnection
         Dim myReader As SQLiteDataReader
-        Dim acct As Long
         Dim x As Integer
         getSetupData = False
         Cursor.Current = Cursors.WaitCursor

@@ -45,7 +45,7 @@ Public Class AccountTests
         Assert.Equal("Beta", globals.accountsX(1).accountName)
         ' A selector opened again from the menu has the active account chosen.
         chart.Close()
-        window.MenuItemDevice1.PerformClick()
+        window.MenuItemSelectAccount.PerformClick()
         Assert.Equal("Beta", window.MdiChildren.OfType(Of frmSelectorNew).Single().lstAccounts.SelectedItem.ToString())
         window.Close()
     End Sub
@@ -107,12 +107,12 @@ Public Class AccountTests
         Assert.Equal("Organization Chart: Beta", window.MdiChildren.OfType(Of frmOrgChart).Single().Text)
         Assert.Equal(globals.accountsX(1).accountID, CLng(globals.activeAccountID))
         Using d As New Dialogs(Dialogs.Press(DialogResult.OK))
-            window.MenuItemDevice1.PerformClick()
+            window.MenuItemSelectAccount.PerformClick()
             Assert.Equal("Account Selector: Please close and save all open charts before selecting another account.", d.Shown.Single())
         End Using
         Assert.False(sel.Visible)
         window.MdiChildren.OfType(Of frmOrgChart).Single().Close()
-        window.MenuItemDevice1.PerformClick()
+        window.MenuItemSelectAccount.PerformClick()
         Assert.True(sel.Visible)
         Assert.Single(window.MdiChildren)
         window.Close()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Start-up as frmSAMmain.Form1_Load runs it, and the Help and About jobs of the main menu.
+''' Start-up as frmSAMmain.frmSAMmain_Load runs it, and the Help and About jobs of the main menu.
 ''' </summary>
 Public Class StartupTests
 
@@ -51,17 +51,17 @@ Public Class StartupTests
         Dim window As New frmSAMmain
         globals.SAMmain = window
         window.IsMdiContainer = True
-        window.MenuItemHelp1.PerformClick()
+        window.MenuItemShowHelp.PerformClick()
         Dim help As frmHelp = DirectCast(window.MdiChildren.Single(), frmHelp)
         Assert.Equal("Help file not found", help.txtHelp.Text)
         Assert.True(help.txtHelp.ReadOnly)
 
         globals.appPath = globals.dataPath
         File.WriteAllText(Path.Combine(globals.appPath, "help.txt"), "How to plan")
-        window.MenuItemHelp1.PerformClick()
+        window.MenuItemShowHelp.PerformClick()
         Assert.Single(window.MdiChildren)
         help.Close()
-        window.MenuItemHelp1.PerformClick()
+        window.MenuItemShowHelp.PerformClick()
         Assert.Equal("How to plan", DirectCast(window.MdiChildren.Single(), frmHelp).txtHelp.Text)
         window.Dispose()
     End Sub
