@@ -36,7 +36,7 @@ Public Class frmContactNew
         If resp = False Then
             Dim msg As String
             msg = "Contact Record could not be retrieved.  Database error."
-            MsgBox(msg, 16, "Database Error")
+            MsgBox(msg, MsgBoxStyle.Critical, "Database Error")
             Exit Sub
         Else
             myContactIndex = crecIndex
@@ -132,9 +132,6 @@ Public Class frmContactNew
         myContactRecord.addr = txtaddress.Text
         myContactRecord.email = txtemail.Text
         myContactRecord.title = txtTitle.Text
-        myContactRecord.com1 = 0
-        myContactRecord.com2 = 0
-        myContactRecord.com3 = 0
         myContactRecord.com1 = chkc1.CheckState
         myContactRecord.com2 = chkc2.CheckState
         myContactRecord.com3 = chkc3.CheckState
@@ -157,7 +154,7 @@ Public Class frmContactNew
             Dim msg As String
             Dim response As Short
             msg = "Error occured saving record.  Record not saved."
-            response = MsgBox(msg, 16, "Contact Record Save Error")
+            response = MsgBox(msg, MsgBoxStyle.Critical, "Contact Record Save Error")
 
         Else
             ' Only the fields shown on the chart are copied into orec(orecIndex) before saveDBS
@@ -185,7 +182,7 @@ Public Class frmContactNew
             Dim msg As String
             Dim resp As Short
             msg = "Note Card Stack is Full.  You must Delete a card before creating a new one."
-            resp = MsgBox(msg, 64, "Note Card Add")
+            resp = MsgBox(msg, MsgBoxStyle.Information, "Note Card Add")
             Exit Sub
         End If
 
@@ -248,7 +245,7 @@ Public Class frmContactNew
                 Dim msg As String
                 Dim i As Short
                 msg = "Are You sure you want to delete this Notecard?"
-                response = MsgBox(msg, MsgBoxStyle.Question + MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.DefaultButton2, "Power Chart Update")
+                response = MsgBox(msg, MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel + MsgBoxStyle.DefaultButton2, "Power Chart Update")
                 If response = MsgBoxResult.Yes Then
                     noteCards(indx).delflag = "9"
                     saveNoteCards(myContactRecord.arecID, myContactRecord.accountID)
@@ -271,7 +268,7 @@ Public Class frmContactNew
             Dim msg As String
             Dim response As Short
             msg = "Please Select a Notecard Title from the Notecard list box."
-            response = MsgBox(msg, 48, "Notecard Selection Alert")
+            response = MsgBox(msg, MsgBoxStyle.Exclamation, "Notecard Selection Alert")
             Exit Sub
         End If
         Dim i As Integer
@@ -281,13 +278,11 @@ Public Class frmContactNew
         noteCard.noteTitle = noteCards(indx).title
         noteCard.noteContent = noteCards(indx).content
         If noteCard.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim ti, tc, ta As String
+            Dim ti As String
             Cursor.Current = Cursors.WaitCursor
-            ta = noteCard.noteTitle
             ' Title and content are kept as typed; saveNoteCards passes them as parameters.
-            noteCards(indx).title = ta
-            tc = noteCard.noteContent
-            noteCards(indx).content = tc
+            noteCards(indx).title = noteCard.noteTitle
+            noteCards(indx).content = noteCard.noteContent
             noteCards(indx).delflag = "0"
             noteCards(indx).newflag = "0"
             ti = Trim(noteCard.noteTitle)

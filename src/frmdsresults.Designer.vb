@@ -39,7 +39,7 @@ Partial Class frmdsresults
 	Public WithEvents lblcurbu As System.Windows.Forms.Label
 	Public WithEvents lblcurpri As System.Windows.Forms.Label
 	Public WithEvents lblContact As System.Windows.Forms.Label
-	Public WithEvents lblA As System.Windows.Forms.Label
+	Public WithEvents lblIntro As System.Windows.Forms.Label
 	Public WithEvents Label1 As System.Windows.Forms.Label
 	Public WithEvents cmdAction As Microsoft.VisualBasic.Compatibility.VB6.ButtonArray
 	'NOTE: The following procedure is required by the Windows Form Designer
@@ -58,7 +58,7 @@ Partial Class frmdsresults
 		Me.lblcurbu = New System.Windows.Forms.Label
 		Me.lblcurpri = New System.Windows.Forms.Label
 		Me.lblContact = New System.Windows.Forms.Label
-		Me.lblA = New System.Windows.Forms.Label
+		Me.lblIntro = New System.Windows.Forms.Label
 		Me.Label1 = New System.Windows.Forms.Label
 		Me.cmdAction = New Microsoft.VisualBasic.Compatibility.VB6.ButtonArray(components)
 		CType(Me.cmdAction, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -191,22 +191,22 @@ Partial Class frmdsresults
 		Me.lblContact.AutoSize = False
 		Me.lblContact.BorderStyle = System.Windows.Forms.BorderStyle.None
 		Me.lblContact.Name = "lblContact"
-		Me.lblA.Text = "A"
-		Me.lblA.Size = New System.Drawing.Size(265, 29)
-		Me.lblA.Location = New System.Drawing.Point(92, 112)
-		Me.lblA.TabIndex = 3
-		Me.lblA.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.lblA.TextAlign = System.Drawing.ContentAlignment.TopLeft
-		Me.lblA.BackColor = System.Drawing.SystemColors.Control
-		Me.lblA.Enabled = True
-		Me.lblA.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.lblA.Cursor = System.Windows.Forms.Cursors.Default
-		Me.lblA.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.lblA.UseMnemonic = True
-		Me.lblA.Visible = True
-		Me.lblA.AutoSize = False
-		Me.lblA.BorderStyle = System.Windows.Forms.BorderStyle.None
-		Me.lblA.Name = "lblA"
+		Me.lblIntro.Text = "A"
+		Me.lblIntro.Size = New System.Drawing.Size(265, 29)
+		Me.lblIntro.Location = New System.Drawing.Point(92, 112)
+		Me.lblIntro.TabIndex = 3
+		Me.lblIntro.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.lblIntro.TextAlign = System.Drawing.ContentAlignment.TopLeft
+		Me.lblIntro.BackColor = System.Drawing.SystemColors.Control
+		Me.lblIntro.Enabled = True
+		Me.lblIntro.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.lblIntro.Cursor = System.Windows.Forms.Cursors.Default
+		Me.lblIntro.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.lblIntro.UseMnemonic = True
+		Me.lblIntro.Visible = True
+		Me.lblIntro.AutoSize = False
+		Me.lblIntro.BorderStyle = System.Windows.Forms.BorderStyle.None
+		Me.lblIntro.Name = "lblIntro"
 		Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopRight
 		Me.Label1.Text = "Current Decision Style determination:"
 		Me.Label1.Font = New System.Drawing.Font("Arial", 9!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -231,7 +231,7 @@ Partial Class frmdsresults
 		Me.Controls.Add(lblcurbu)
 		Me.Controls.Add(lblcurpri)
 		Me.Controls.Add(lblContact)
-		Me.Controls.Add(lblA)
+		Me.Controls.Add(lblIntro)
 		Me.Controls.Add(Label1)
 		Me.cmdAction.SetIndex(_cmdAction_1, CType(1, Short))
 		Me.cmdAction.SetIndex(_cmdAction_0, CType(0, Short))

@@ -22,9 +22,8 @@ Friend Class frmdsresults
 	End Property
 	
 	Private Sub cmdAction_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAction.Click
-        Dim Index As Short = cmdAction.GetIndex(eventSender)
         ' Index 0 is "Update" and 1 is "Don't Update". The form closes on either.
-        Select Case Index
+        Select Case cmdAction.GetIndex(eventSender)
             Case 0
                 globals.updateflag = True
             Case 1
@@ -36,7 +35,7 @@ Friend Class frmdsresults
 	Private Sub frmdsresults_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         'the frame drawn round the offered styles lies under their labels
         Shape1.SendToBack()
-        lblA.Text = "Based on questionnaire results, " & "the following Decision Style determination is offered:"
+        lblIntro.Text = "Based on questionnaire results, " & "the following Decision Style determination is offered:"
         lblContact.Text = "Contact Name: " & Trim(contactRec.firstname) & " " & Trim(contactRec.lastname)
         lblcurpri.Text = Trim(contactRec.dSPri)
         lblcurbu.Text = Trim(contactRec.dSBU)

@@ -59,7 +59,7 @@ Partial Public Class frmdsQuestions
 
     End Sub
 
-    Private Sub decisionStylesQuestions_Load( _
+    Private Sub frmdsQuestions_Load( _
      ByVal sender As Object, ByVal e As System.EventArgs) _
      Handles MyBase.Load
 
@@ -119,16 +119,13 @@ Partial Public Class frmdsQuestions
                 dscol = ""
             End If
         Loop
-        Dim x As Short = 0
 
         ' Any nonzero value checks the option and zero clears it. Positions 1 to 4 hold the two
         ' option pairs of frame 1.
         optfr1A0.Checked = dsData(1)
         optfr1A1.Checked = dsData(2)
-        x = 2
         optfr1B0.Checked = dsData(3)
         optfr1B1.Checked = dsData(4)
-        x = 4
         'Data Frame 2
         chkfr2Yes0.CheckState = dsData(5)
         chkfr2Yes1.CheckState = dsData(6)
@@ -136,27 +133,23 @@ Partial Public Class frmdsQuestions
         chkfr2Yes3.CheckState = dsData(8)
         chkfr2Yes4.CheckState = dsData(9)
         chkfr2Yes5.CheckState = dsData(10)
-        x = 10
         chkfr2No0.CheckState = dsData(11)
         chkfr2No1.CheckState = dsData(12)
         chkfr2No2.CheckState = dsData(13)
         chkfr2No3.CheckState = dsData(14)
         chkfr2No4.CheckState = dsData(15)
         chkfr2No5.CheckState = dsData(16)
-        x = 16
         'data frame 3
         chkfr3Yes0.CheckState = dsData(17)
         chkfr3Yes1.CheckState = dsData(18)
         chkfr3Yes2.CheckState = dsData(19)
         chkfr3Yes3.CheckState = dsData(20)
         chkfr3Yes4.CheckState = dsData(21)
-        x = 21
         chkfr3No0.CheckState = dsData(22)
         chkfr3No1.CheckState = dsData(23)
         chkfr3No2.CheckState = dsData(24)
         chkfr3No3.CheckState = dsData(25)
         chkfr3No4.CheckState = dsData(26)
-        x = 26
         'data frame 4
         chkfr40.CheckState = dsData(27)
         chkfr41.CheckState = dsData(28)
@@ -165,7 +158,6 @@ Partial Public Class frmdsQuestions
         chkfr44.CheckState = dsData(31)
         chkfr45.CheckState = dsData(32)
         chkfr46.CheckState = dsData(33)
-        x = 33
         'data frame 5
         chkfr50.CheckState = dsData(34)
         chkfr51.CheckState = dsData(35)
@@ -181,7 +173,6 @@ Partial Public Class frmdsQuestions
         chkfr511.CheckState = dsData(45)
         chkfr512.CheckState = dsData(46)
         chkfr513.CheckState = dsData(47)
-        x = 47
         'data frame 6
         chkfr60.CheckState = dsData(48)
         chkfr61.CheckState = dsData(49)
@@ -193,14 +184,12 @@ Partial Public Class frmdsQuestions
         chkfr67.CheckState = dsData(55)
         chkfr68.CheckState = dsData(56)
         chkfr69.CheckState = dsData(57)
-        x = 57
         'data frame 7
         chkfr70.CheckState = dsData(58)
         chkfr71.CheckState = dsData(59)
         chkfr72.CheckState = dsData(60)
         chkfr73.CheckState = dsData(61)
         chkfr74.CheckState = dsData(62)
-        x = 62
         'data frame 8
         chkfr80.CheckState = dsData(63)
         chkfr81.CheckState = dsData(64)
@@ -237,14 +226,11 @@ Partial Public Class frmdsQuestions
     ''' parses it.
     ''' </summary>
     Sub collector()
-        Dim x As Short = 0
 
         dsData(1) = optfr1A0.Checked
         dsData(2) = optfr1A1.Checked
-        x = 2
         dsData(3) = optfr1B0.Checked
         dsData(4) = optfr1B1.Checked
-        x = 4
         'Data Frame 2
         dsData(5) = chkfr2Yes0.CheckState
         dsData(6) = chkfr2Yes1.CheckState
@@ -258,7 +244,6 @@ Partial Public Class frmdsQuestions
         dsData(14) = chkfr2No3.CheckState
         dsData(15) = chkfr2No4.CheckState
         dsData(16) = chkfr2No5.CheckState
-        x = 16
         'data frame 3
         dsData(17) = chkfr3Yes0.CheckState
         dsData(18) = chkfr3Yes1.CheckState
@@ -293,7 +278,6 @@ Partial Public Class frmdsQuestions
         dsData(45) = chkfr511.CheckState
         dsData(46) = chkfr512.CheckState
         dsData(47) = chkfr513.CheckState
-        x = 47
         'data frame 6
         dsData(48) = chkfr60.CheckState
         dsData(49) = chkfr61.CheckState
@@ -305,14 +289,12 @@ Partial Public Class frmdsQuestions
         dsData(55) = chkfr67.CheckState
         dsData(56) = chkfr68.CheckState
         dsData(57) = chkfr69.CheckState
-        x = 57
         'data frame 7
         dsData(58) = chkfr70.CheckState
         dsData(59) = chkfr71.CheckState
         dsData(60) = chkfr72.CheckState
         dsData(61) = chkfr73.CheckState
         dsData(62) = chkfr74.CheckState
-        x = 62
         'data frame 8
         dsData(63) = chkfr80.CheckState
         dsData(64) = chkfr81.CheckState
