@@ -6,8 +6,7 @@ Partial Friend Class frmLocAdd
 	''' Index 0 is Ok and 1 is Cancel, per SetIndex; only Ok stores the trimmed location.
 	''' </summary>
 	Private Sub cmdAction_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAction.Click
-		Dim Index As Short = cmdAction.GetIndex(eventSender)
-		Select Case Index
+		Select Case cmdAction.GetIndex(eventSender)
 			Case 0
 				cancelflag = False
 				label = Trim(txtLocation.Text)

@@ -40,10 +40,8 @@ Public Class frmOrgChart
 
     Private Sub frmOrgChart_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        ' Only the last pair counts, so the form opens at 805 by 630. It must come before
-        ' setDrawPage, which sizes mDraw from the client area.
-        Me.Width = 770
-        Me.Height = 540
+        ' The form opens at 805 by 630. This must come before setDrawPage, which sizes mDraw from
+        ' the client area.
         Me.Width = 805
         Me.Height = 630
 
@@ -56,7 +54,7 @@ Public Class frmOrgChart
         Dim j As Boolean = False
         loadaccount()
         ilines = 0
-        mDraw.AutoScale = 0
+        mDraw.AutoScale = BTIS.MetaDraw.AutoScaleMode.Off
         mDraw.ZoomFactor = 0.9
 
         showLinesFlag = False
@@ -71,7 +69,7 @@ Public Class frmOrgChart
         mDraw.PicHeight = 0
         mDraw.Clear()
 
-        mDraw.ScaleUnits = 3
+        mDraw.ScaleUnits = BTIS.MetaDraw.ScaleUnits.Inches
         mDraw.OrigWidth = 9
         mDraw.OrigHeight = 6
         mDraw.PicLeft = 0
@@ -80,7 +78,7 @@ Public Class frmOrgChart
         ' axes. The coordinates in orec use these page units.
         mDraw.PicWidth = 9000
         mDraw.PicHeight = 6000
-        mDraw.EventMask = 0
+        mDraw.EventMask = BTIS.MetaDraw.EventMasks.None
 
         mDrawPC.Visible = False
 
@@ -96,7 +94,7 @@ Public Class frmOrgChart
         ToolStripEdit.Visible = False
         ToolStripInfluenceLines.Visible = True
         opmode = 1
-        mDraw.EditMode = 0
+        mDraw.EditMode = BTIS.MetaDraw.EditMode.None
         mDraw.HotSpots = True
 
         mDraw.GridAlign = True
@@ -150,26 +148,26 @@ Public Class frmOrgChart
                 ' Toolbar handlers set newLineType and EditMode 11 just before calling, so
                 ' this normally switches to line drawing (EditMode 1). Index 2 pairs with line
                 ' type 3 and index 3 with type 2.
-                If mDraw.EditMode <> 1 And newLineType = 1 Then
-                    mDraw.EditMode = 1
+                If mDraw.EditMode <> BTIS.MetaDraw.EditMode.Line And newLineType = 1 Then
+                    mDraw.EditMode = BTIS.MetaDraw.EditMode.Line
                     newLineType = 1
                 Else
-                    mDraw.EditMode = 11  'itemdialog
+                    mDraw.EditMode = BTIS.MetaDraw.EditMode.User1  'itemdialog
                 End If
 
             Case 2
-                If mDraw.EditMode <> 1 And newLineType = 3 Then
-                    mDraw.EditMode = 1
+                If mDraw.EditMode <> BTIS.MetaDraw.EditMode.Line And newLineType = 3 Then
+                    mDraw.EditMode = BTIS.MetaDraw.EditMode.Line
                     newLineType = 3
                 Else
-                    mDraw.EditMode = 11  'itemdialog
+                    mDraw.EditMode = BTIS.MetaDraw.EditMode.User1  'itemdialog
                 End If
             Case 3
-                If mDraw.EditMode <> 1 And newLineType = 2 Then
-                    mDraw.EditMode = 1
+                If mDraw.EditMode <> BTIS.MetaDraw.EditMode.Line And newLineType = 2 Then
+                    mDraw.EditMode = BTIS.MetaDraw.EditMode.Line
                     newLineType = 2
                 Else
-                    mDraw.EditMode = 11  'itemdialog
+                    mDraw.EditMode = BTIS.MetaDraw.EditMode.User1  'itemdialog
                 End If
 
             Case 4
@@ -178,14 +176,13 @@ Public Class frmOrgChart
                 msg = "Do you Wish to Save Your Changes?"
                 Dim icon As Object
 
-                ' 3 + 32 is Yes/No/Cancel with a question icon. 6 is Yes and 7 is No; Cancel
-                ' changes nothing.
-                icon = 3 + 32
+                ' Cancel changes nothing.
+                icon = MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question
                 title = "Chart Edit"
                 Dim retcod As Integer
                 retcod = MsgBox(msg, icon, title)
                 '-----------------------------------
-                If retcod = 6 Then
+                If retcod = MsgBoxResult.Yes Then
                     Dim ans As String
                     ans = "Yes"
                     'save all changes 
@@ -198,7 +195,7 @@ Public Class frmOrgChart
 
                 End If
                 '-----------------------------------
-                If retcod = 7 Then
+                If retcod = MsgBoxResult.No Then
                     Dim rtn As Boolean
                     Cursor.Current = Cursors.WaitCursor
                     Application.DoEvents()
@@ -206,7 +203,7 @@ Public Class frmOrgChart
                     ' redrawn from them.
                     rtn = getDBS()
                     newLineType = 0
-                    mDraw.EditMode = 0
+                    mDraw.EditMode = BTIS.MetaDraw.EditMode.None
                     mDraw.PicWidth = 0
                     mDraw.PicHeight = 0
                     mDraw.Clear()
@@ -227,7 +224,6 @@ Public Class frmOrgChart
 
                 If mDraw.ObjSelected = True Then
                     'an object is selected 
-                    Dim retcd As Short
                     Dim bretcd As Boolean
                     bretcd = removeObj(CInt(mDraw.Current))
                 Else
@@ -251,20 +247,19 @@ Public Class frmOrgChart
     Private Sub setViewMode()
 
         If mDraw.Current > 5 Then mDraw.ObjSelected = False
-        mDraw.GridShow = 0
-        mDraw.EditMode = 0
+        mDraw.GridShow = BTIS.MetaDraw.GridView.None
+        mDraw.EditMode = BTIS.MetaDraw.EditMode.None
         viewMode = "normal"
         ilines = -1
-        If chrtscale = "norm" Then mDraw.AutoScale = 1
+        If chrtscale = "norm" Then mDraw.AutoScale = BTIS.MetaDraw.AutoScaleMode.First
     End Sub
     Private Sub cmdOpMode(ByVal index As Integer)
         'new Org Block
-        Dim j As Integer
         Select Case index
             Case 0
                 ' setting up chart   
                 mDraw.GridShow = -1
-                mDrawPC.EditMode = 11  'itemdialog
+                mDrawPC.EditMode = BTIS.MetaDraw.EditMode.User1  'itemdialog
                 mDraw.ShowInvisible = True
 
             Case 1
@@ -276,12 +271,12 @@ Public Class frmOrgChart
                             msg = "Your Power Chart must be updated. To completely re-generate your Power Chart click YES." & vbCrLf
                             msg = msg & "Click NO to use your existing Power Chart."
                             Dim icon As Integer
-                            ' 3 + 32 + 256 is Yes/No/Cancel with No as default. Only Cancel (2)
-                            ' exits and leaves OrgEditFlag set; Yes and No both clear it.
-                            icon = 3 + 32 + 256
+                            ' Only Cancel exits and leaves OrgEditFlag set; Yes and No both clear
+                            ' it.
+                            icon = MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2
                             Dim retcod As Integer
                             retcod = MsgBox(msg, icon, title)
-                            If retcod = 2 Then
+                            If retcod = MsgBoxResult.Cancel Then
                                 'dont recreate Power Chart,just redraw existing one 
                                 Exit Sub
 
@@ -296,9 +291,7 @@ Public Class frmOrgChart
             Case 2
                 Select Case CInt(opmode)
                     Case 1
-                        Dim cmdtype As String
-                        cmdtype = "org"
-                        printchart(cmdtype)
+                        printchart("org")
                 End Select
 
             Case 3
@@ -388,8 +381,6 @@ Public Class frmOrgChart
         idex = 1
         type = mDraw.ObjType
         Dim al As Short
-        al = 30
-        ' Arrowhead length is 80; the 30 before it is overwritten.
         al = 80
 
         mpt(1) = Nothing
@@ -455,17 +446,17 @@ Public Class frmOrgChart
 
 
         mDraw.Current = 4
-        mDraw.LineStyle = 0
+        mDraw.LineStyle = BTIS.MetaDraw.LineStyle.Solid
         mDraw.LineColor = System.Drawing.Color.FromName("red")
         mDraw.LineWidth = 1
 
-        mDraw.AddObject(1, x2, y2, i7, i8)
+        mDraw.AddObject(OBJT_LINE, x2, y2, i7, i8)
         mDraw.ObjVisible = False
         mDraw.ObjHotSpot = 0
         orec(objrec).aobjnum1 = mDraw.Current
         mDraw.ObjTag = "arrow"
 
-        mDraw.AddObject(1, x2, y2, i5, i6)
+        mDraw.AddObject(OBJT_LINE, x2, y2, i5, i6)
         mDraw.ObjVisible = False
         mDraw.ObjHotSpot = 0
         orec(objrec).aobjnum2 = mDraw.Current
@@ -473,13 +464,13 @@ Public Class frmOrgChart
 
         '''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         If sides = 2 Then
-            mDraw.AddObject(1, x1, y1, i1, i2)
+            mDraw.AddObject(OBJT_LINE, x1, y1, i1, i2)
             orec(objrec).aobjnum3 = mDraw.Current
             mDraw.ObjVisible = False
             mDraw.ObjHotSpot = 0
             mDraw.ObjTag = "arrow"
 
-            mDraw.AddObject(1, x1, y1, i3, i4)
+            mDraw.AddObject(OBJT_LINE, x1, y1, i3, i4)
             orec(objrec).aobjnum4 = mDraw.Current
             mDraw.ObjVisible = False
             mDraw.ObjHotSpot = 0
@@ -509,7 +500,7 @@ Public Class frmOrgChart
         title = frmnb.title
         If Len(lastname) = 0 Then
             msg1 = "You Must Enter a Last Name to Add an Org Block."
-            icon = 48
+            icon = MsgBoxStyle.Exclamation
             title = "Org Block Add"
             retcd = MsgBox(msg1, icon, title)
             mDraw.EventMask = 8 + 16 + 32 + 128 + 256
@@ -522,7 +513,7 @@ Public Class frmOrgChart
         ' refused.
         If mobjnum = 0 Then
             msg1 = "Too many objects or DB is corrupt.  Can't Add."
-            icon = 16
+            icon = MsgBoxStyle.Critical
             title = "Org Block Add"
             retcd = MsgBox(msg1, icon, title)
             mDraw.EventMask = 8 + 16 + 32 + 128 + 256
@@ -610,8 +601,8 @@ Public Class frmOrgChart
                 mDraw.Current = 4 ' set to first empty object 
                 mDraw.LineWidth = 2
                 mDraw.LineColor = System.Drawing.Color.FromName("black")
-                mDraw.LineStyle = 0
-                mDraw.AddObject(1, ileft, itop, iright, ibottom)
+                mDraw.LineStyle = BTIS.MetaDraw.LineStyle.Solid
+                mDraw.AddObject(OBJT_LINE, ileft, itop, iright, ibottom)
                 orec(c).monumber = mDraw.Current
                 ' The tag is the record index as text; event handlers and moveOrgObject use CInt
                 ' on it to find the record.
@@ -646,10 +637,10 @@ Public Class frmOrgChart
                 ibottom = orec(c).b_yf
                 report = Str(ileft) & Str(itop) & Str(iright) & Str(ibottom)
                 mDraw.Current = 4 ' set to first empty object 
-                mDraw.LineStyle = 0
+                mDraw.LineStyle = BTIS.MetaDraw.LineStyle.Solid
                 mDraw.LineColor = System.Drawing.Color.FromName("Red")
                 mDraw.LineWidth = 1
-                mDraw.AddObject(1, ileft, itop, iright, ibottom)
+                mDraw.AddObject(OBJT_LINE, ileft, itop, iright, ibottom)
                 orec(c).monumber = mDraw.Current
 
 
@@ -682,19 +673,19 @@ Public Class frmOrgChart
     ''' groups them and tags the group with the record index. It reads the shared firstname,
     ''' lastname and title, and leaves the grouped block Current.
     ''' </summary>
-    Sub drawblock(ByRef cobjrec As Short, ByRef left_Renamed As Integer, ByRef top_Renamed As Integer)
+    Sub drawblock(ByRef cobjrec As Short, ByRef blockLeft As Integer, ByRef blockTop As Integer)
         'draws the block referenced by cobjrec 
         'left and top are the object records location coordinates 
-        Dim botm, rite, bx As Integer
+        Dim bx As Integer
         ' Events are masked while the parts are assembled and restored at the end, so the Change
         ' handler does not see the intermediate objects.
-        mDraw.EventMask = 0
+        mDraw.EventMask = BTIS.MetaDraw.EventMasks.None
         Dim blockfile As String = "orgbl4.wmf"
         Dim bfp As String
         bfp = (System.IO.Path.Combine(dataPath, blockfile))
         ' This second Combine replaces the first, so the picture is loaded from appPath.
         bfp = (System.IO.Path.Combine(appPath, blockfile))
-        mDraw.LoadPicture(bfp, 2, 2)
+        mDraw.LoadPicture(bfp, BTIS.MetaDraw.PictureSource.Filename, BTIS.MetaDraw.PictureType.MetaFile)
         Dim r1 As New Rectangle
         Dim ol As Short = 0
         Dim bx1, bx2, by1, by2 As Single
@@ -709,11 +700,11 @@ Public Class frmOrgChart
         by2 = r1.Bottom
 
         Dim left, top As Single
-        Dim bx11, bx22, by11, by22 As Single
-        left = left_Renamed  'location of where to put block 
-        top = top_Renamed 'location of where to put block 
-        bx11 = left_Renamed + bx1 - bx2  ' right 
-        by11 = top_Renamed + by2 - by1  ' bottom 
+        Dim bx11, by11 As Single
+        left = blockLeft  'location of where to put block 
+        top = blockTop 'location of where to put block 
+        bx11 = blockLeft + bx1 - bx2  ' right 
+        by11 = blockTop + by2 - by1  ' bottom 
 
         Dim w, H As Integer
         w = Math.Abs(bx11 - left)
@@ -721,11 +712,11 @@ Public Class frmOrgChart
         ' The extra 10 in width and 120 in height leave room for the name and title, placed 40 and
         ' 80 below the top. A 900 by 300 picture at (100, 100) gets bounds 910 by 420 at (100,
         ' 100).
-        Dim blank As New System.Drawing.Rectangle(left_Renamed, top_Renamed, w + 10, H + 120)
+        Dim blank As New System.Drawing.Rectangle(blockLeft, blockTop, w + 10, H + 120)
 
         mDraw.ObjSetBounds(blank) 'page 
         mDraw.ObjOpened = True
-        x = mDraw.ObjCount(1)
+        x = mDraw.ObjCount(OBJT_LINE)
 
 
         mDraw.ObjMove(5)
@@ -736,7 +727,7 @@ Public Class frmOrgChart
 
         ob = mDraw.ObjType
         mDraw.ObjMove(0)
-        mDraw.FillStyle = 0 'moterrainfill
+        mDraw.FillStyle = BTIS.MetaDraw.FillStyle.Solid
         mDraw.FillColor = System.Drawing.Color.Gray
         mDraw.LineColor = System.Drawing.Color.Orange
         Dim newbounds As New Rectangle
@@ -749,7 +740,7 @@ Public Class frmOrgChart
         br = mDraw.ObjType
         mDraw.ObjMove(0)
         ob = mDraw.ObjType
-        mDraw.FillStyle = 0 'moterrainfill
+        mDraw.FillStyle = BTIS.MetaDraw.FillStyle.Solid
         mDraw.FillColor = System.Drawing.Color.Cornsilk
         mDraw.LineColor = System.Drawing.Color.Blue
         ml = New Rectangle
@@ -771,17 +762,17 @@ Public Class frmOrgChart
         ml = mDraw.ObjGetBounds()
         newbounds = New System.Drawing.Rectangle(ml.Left, ml.Top + 40, 0, 0)
         mDraw.ObjSetBounds(newbounds)
-        mDraw.TextStyle = 3
+        mDraw.TextStyle = BTIS.MetaDraw.TextStyle.Bold Or BTIS.MetaDraw.TextStyle.Italic
         mDraw.FontName = "Arial"
         mDraw.FontSize = 12 'SizeConstants.moMediumFont
-        mDraw.TextHAlign = 1 'HAlignConstants.moHAlignCenter
+        mDraw.TextHAlign = BTIS.MetaDraw.TextHAlign.Center 'HAlignConstants.moHAlignCenter
         mDraw.ForeColor = System.Drawing.Color.Blue
 
         Dim c1, c2 As Integer
         c1 = mDraw.ObjLeft
         c2 = mDraw.ObjRight - mDraw.ObjLeft
         centertext(c1, c2, bx)
-        mDraw.TextStyle = 0
+        mDraw.TextStyle = BTIS.MetaDraw.TextStyle.Plain
         ' title is the shared variable, so this cut to 22 characters also changes the title
         ' NewBlock stores in the record after drawing.
         If title.Length > 22 Then
@@ -799,15 +790,15 @@ Public Class frmOrgChart
         newbounds = New System.Drawing.Rectangle(ml.Left, ml.Top + 80, 0, 0)
         mDraw.ObjSetBounds(newbounds)
         mDraw.ForeColor = System.Drawing.Color.Blue
-        mDraw.TextStyle = 3
+        mDraw.TextStyle = BTIS.MetaDraw.TextStyle.Bold Or BTIS.MetaDraw.TextStyle.Italic
         mDraw.FontName = "Arial"
         mDraw.FontSize = 11 ' SizeConstants.moMediumFont
-        mDraw.TextHAlign = 1 ' HAlignConstants.moHAlignCenter
+        mDraw.TextHAlign = BTIS.MetaDraw.TextHAlign.Center ' HAlignConstants.moHAlignCenter
         mDraw.Text = title
         c1 = mDraw.ObjLeft
         c2 = mDraw.ObjRight - mDraw.ObjLeft
         centertext(c1, c2, bx)
-        mDraw.TextStyle = 0
+        mDraw.TextStyle = BTIS.MetaDraw.TextStyle.Plain
 
 
         mDraw.ObjOpened = False
@@ -821,8 +812,8 @@ Public Class frmOrgChart
 
         ob = mDraw.Current
 
-        mDraw.ObjStatus = 4 'object selected 
-        mDraw.ObjStatus = 2 'object hilited 
+        mDraw.ObjStatus = BTIS.MetaDraw.ObjStatus.Selected 'object selected 
+        mDraw.ObjStatus = BTIS.MetaDraw.ObjStatus.Current 'object hilited 
 
 
         mDraw.ObjHotSpot = 1039
@@ -906,11 +897,11 @@ Public Class frmOrgChart
 
         Dim i As Integer
 
-        Dim xso, xfo, yso, yfo As Integer
-        xfo = 0
-        xso = 0
-        yfo = 0
-        yso = 0
+        Dim endY, endX, startY, startX As Integer
+        endX = 0
+        endY = 0
+        startX = 0
+        startY = 0
 
         'something is being moved or resized
 
@@ -944,20 +935,20 @@ Public Class frmOrgChart
                         mDraw.Current = orec(c).monumber
 
                         'get old values before assigning new values 
-                        getpointsmove(xfo, xso, yfo, yso)
+                        getpointsmove(endX, endY, startX, startY)
 
 
-                        ' yfo and yso hold the line's start point, so the start is shifted by the
-                        ' block's offset. A block dragged from left 100 to 250 gives xdiff 150,
-                        ' and a line starting at X 180 then starts at X 330.
-                        orec(c).l_xs = CInt(yfo + xdiff)
-                        orec(c).t_ys = CInt(yso + ydiff)
+                        ' The line's start point is shifted by the block's offset. A block dragged
+                        ' from left 100 to 250 gives xdiff 150, and a line starting at X 180 then
+                        ' starts at X 330.
+                        orec(c).l_xs = CInt(startX + xdiff)
+                        orec(c).t_ys = CInt(startY + ydiff)
                         idex = 1
 
                         mpt(0).X = CInt(orec(c).l_xs)
                         mpt(0).Y = CInt(orec(c).t_ys)
 
-                        i = mDraw.ObjSetParams(0, idex, mpt, 0)
+                        i = mDraw.ObjSetParams(0, idex, mpt, BTIS.MetaDraw.CoordType.Pixels)
                         arrows(c, orec(c).ilinetype)
                         mDraw.Current = orec(c).monumber
 
@@ -967,16 +958,16 @@ Public Class frmOrgChart
                         env = mDraw.ObjType
                         arrowgone(c)
                         mDraw.Current = orec(c).monumber
-                        getpointsmove(xfo, xso, yfo, yso)
+                        getpointsmove(endX, endY, startX, startY)
 
-                        ' xfo and xso hold the end point's X and Y, shifted by the block's offset.
-                        orec(c).r_xf = CInt(xfo + xdiff)
-                        orec(c).b_yf = CInt(xso + ydiff)
+                        ' The end point is shifted by the block's offset.
+                        orec(c).r_xf = CInt(endX + xdiff)
+                        orec(c).b_yf = CInt(endY + ydiff)
 
                         mpt(0).X = CInt(orec(c).r_xf)
                         mpt(0).Y = CInt(orec(c).b_yf)
                         idex = 1
-                        i = mDraw.ObjSetParams(1, idex, mpt, 0)
+                        i = mDraw.ObjSetParams(1, idex, mpt, BTIS.MetaDraw.CoordType.Pixels)
                         arrows(c, orec(c).ilinetype)
                         mDraw.Current = orec(c).monumber
                     End If 'startorgblock
@@ -989,28 +980,27 @@ Public Class frmOrgChart
 
 
     End Sub
-    Private Sub moveOline(ByVal objrec As Short, ByRef metaobjectnum As BTIS.MetaDraw.ObjHandle)
+    Private Sub moveOline(ByVal objrec As Short, ByRef metaobjectnum As Integer)
         'this routine performs the actual block object move or resize 
-        Dim xfo As Integer
-        Dim xso As Integer
-        Dim yfo As Integer
-        Dim yso As Integer
-        xfo = 0
-        xso = 0
-        yfo = 0
-        yso = 0
+        Dim endX As Integer
+        Dim endY As Integer
+        Dim startX As Integer
+        Dim startY As Integer
+        endX = 0
+        endY = 0
+        startX = 0
+        startY = 0
 
         'object is being moved or resized
 
         'We know what it is , lets see what happened 
-        getpointsmove(xfo, xso, yfo, yso)
+        getpointsmove(endX, endY, startX, startY)
 
-        ' yfo and yso are the start point, xfo and xso the end point. Org lines have no links or
-        ' arrowheads, so only coordinates are stored.
-        orec(objrec).l_xs = yfo
-        orec(objrec).t_ys = yso
-        orec(objrec).r_xf = xfo
-        orec(objrec).b_yf = xso
+        ' Org lines have no links or arrowheads, so only coordinates are stored.
+        orec(objrec).l_xs = startX
+        orec(objrec).t_ys = startY
+        orec(objrec).r_xf = endX
+        orec(objrec).b_yf = endY
 
 
     End Sub
@@ -1028,27 +1018,26 @@ Public Class frmOrgChart
         Dim x As Integer
         'we know what it is , lets see what happened 
 
-        Dim xfo As Integer
-        Dim xso As Integer
-        Dim yfo As Integer
-        Dim yso As Integer
-        xfo = 0
-        xso = 0
-        yfo = 0
-        yso = 0
-        getpointsmove(xfo, xso, yfo, yso)
+        Dim endX As Integer
+        Dim endY As Integer
+        Dim startX As Integer
+        Dim startY As Integer
+        endX = 0
+        endY = 0
+        startX = 0
+        startY = 0
+        getpointsmove(endX, endY, startX, startY)
 
         Dim st As Integer
         Dim fin As Integer
-        ' yfo, yso are the start point and xfo, xso the end point.
-        st = InOrgblock(yfo, yso)
-        fin = InOrgblock(xfo, xso)
+        st = InOrgblock(startX, startY)
+        fin = InOrgblock(endX, endY)
 
         If st < 0 Or fin < 0 Then
 
             m = "The line you are moving or resizing must start in an Org Block and must end in an Org Block."
             Dim icon As Short
-            icon = 64
+            icon = MsgBoxStyle.Information
             Dim bt As Boolean
             bt = MsgBox(m, icon, title)
 
@@ -1056,13 +1045,13 @@ Public Class frmOrgChart
             'reset line to where it was before the move/resize above
             mpt(0).X = orec(objrec).r_xf ' get righ hand corner of line
             mpt(0).Y = orec(objrec).b_yf
-            x = mDraw.ObjSetParams(1, idex, mpt, 0)
+            x = mDraw.ObjSetParams(1, idex, mpt, BTIS.MetaDraw.CoordType.Pixels)
 
             idex = 1
 
             mpt(0).X = orec(objrec).l_xs
             mpt(0).Y = orec(objrec).t_ys
-            x = mDraw.ObjSetParams(0, idex, mpt, 0)
+            x = mDraw.ObjSetParams(0, idex, mpt, BTIS.MetaDraw.CoordType.Pixels)
             Exit Sub
 
         End If
@@ -1074,10 +1063,10 @@ Public Class frmOrgChart
 
         ' a is set when the new start and end have swapped vertical order compared with the
         ' record. Equal Y values never set it.
-        If (orec(objrec).t_ys < orec(objrec).b_yf) And yso > xso Then
+        If (orec(objrec).t_ys < orec(objrec).b_yf) And startY > endY Then
             a = True
         End If
-        If (orec(objrec).t_ys > orec(objrec).b_yf) And yso < xso Then
+        If (orec(objrec).t_ys > orec(objrec).b_yf) And startY < endY Then
             a = True
         End If
 
@@ -1086,24 +1075,24 @@ Public Class frmOrgChart
             'move 
 
             idex = 1
-            mpt(0).X = yfo
-            mpt(0).Y = yso
-            x = mDraw.ObjSetParams(1, idex, mpt, 0)
+            mpt(0).X = startX
+            mpt(0).Y = startY
+            x = mDraw.ObjSetParams(1, idex, mpt, BTIS.MetaDraw.CoordType.Pixels)
 
             idex = 1
-            mpt(0).X = xfo
-            mpt(0).Y = xso
-            x = mDraw.ObjSetParams(0, idex, mpt, 0)
+            mpt(0).X = endX
+            mpt(0).Y = endY
+            x = mDraw.ObjSetParams(0, idex, mpt, BTIS.MetaDraw.CoordType.Pixels)
 
         End If
 
         ' Re-read after the possible swap so the record matches the drawing.
-        getpointsmove(xfo, xso, yfo, yso)
+        getpointsmove(endX, endY, startX, startY)
 
-        orec(objrec).l_xs = yfo
-        orec(objrec).t_ys = yso
-        orec(objrec).r_xf = xfo
-        orec(objrec).b_yf = xso
+        orec(objrec).l_xs = startX
+        orec(objrec).t_ys = startY
+        orec(objrec).r_xf = endX
+        orec(objrec).b_yf = endY
 
         mDraw.Current = orec(objrec).monumber
         arrowgone(objrec)
@@ -1119,10 +1108,8 @@ Public Class frmOrgChart
 
     End Sub
     ''' <summary>
-    ''' Parameter order differs from the names callers use. Callers pass (xfo, xso, yfo, yso), so
-    ''' xfo and xso get the end point's X and Y (params index 1), and yfo and yso get the start
-    ''' point's X and Y (index 0). It reads whichever object is Current, so callers put the line
-    ''' there first.
+    ''' Reads the end point (params index 1) into xf and yf and the start point (index 0) into xs
+    ''' and ys. It reads whichever object is Current, so callers put the line there first.
     ''' </summary>
     Private Function getpointsmove(ByRef xf As Integer, ByRef yf As Integer, ByRef xs As Integer, ByRef ys As Integer) As Boolean
         'We know what it is , lets see what happened 
@@ -1134,7 +1121,7 @@ Public Class frmOrgChart
         'check if object is a line or is something else 
         Dim otype As Object
         otype = mDraw.ObjType
-        If otype <> 1 Then
+        If otype <> OBJT_LINE Then
             idex = 1
         End If
         ''''''''''''''''''''''''''''''''''''''''''''''
@@ -1178,8 +1165,6 @@ Public Class frmOrgChart
     ''' </summary>
     Sub NewLine(ByRef linetype As Integer)
         'new line
-        Dim c As Object
-
 
         Dim x As Short
         Dim mpt(1) As System.Drawing.Point
@@ -1467,7 +1452,7 @@ Public Class frmOrgChart
         mDraw.FontSize = 8
         mDraw.FontName = "Arial"
         mDraw.LineColor = System.Drawing.Color.FromName("black")
-        mDraw.AddObject(10, xl, yb, xr, yt)
+        mDraw.AddObject(BTIS.MetaDraw.ObjectTypes.Text, xl, yb, xr, yt)
         mDraw.Text = mstr
     End Sub
     ''' <summary>
@@ -1487,7 +1472,7 @@ Public Class frmOrgChart
 
         If objhndle <= 4 Then
             msg = "Problem with Object Record (" & Str(objhndle) & ").  Can't Delete"
-            icon = 16
+            icon = MsgBoxStyle.Critical
             title = "Delete Chart Object"
             retcd = MsgBox(msg, icon, title)
             rtn = False
@@ -1502,7 +1487,7 @@ Public Class frmOrgChart
         If objtag = "" Then
             ' Object tag is not set. Cant identify. 
             msg = "Please select an object"
-            icon = 48
+            icon = MsgBoxStyle.Exclamation
             title = "Delete Chart Object"
             retcd = MsgBox(msg, icon, title)
             rtn = False
@@ -1608,8 +1593,6 @@ Public Class frmOrgChart
         Try
             test = mDraw.ObjSelected
         Catch ex As Exception
-            Dim o As String
-            o = "oh, oh!"
             mDraw.Current = 5
         End Try
         lblobjtype.Text = CStr(mDraw.ObjType)
@@ -1626,8 +1609,6 @@ Public Class frmOrgChart
                 Try
                     t = mDraw.ObjSelected
                 Catch ex As Exception
-                    Dim o As String
-                    o = "oh, oh!"
                     mDraw.Current = 5
                 End Try
                 If mDraw.Current < 1 Then
@@ -1658,24 +1639,24 @@ Public Class frmOrgChart
                 End If
             Case 2
                 If mDraw.Current > 5 Then
-                    If mDraw.ObjType = 1 Then 'line object
+                    If mDraw.ObjType = OBJT_LINE Then 'line object
                         ' Styles follow newLineType: 1 is a black org line of width 2, while
                         ' 2 and 3 are red influence lines of width 1.
                         If newLineType = 1 Then
                             mDraw.Action(2)
                             mDraw.LineWidth = 2
                             mDraw.LineColor = System.Drawing.Color.FromName("black")
-                            mDraw.LineStyle = 0
+                            mDraw.LineStyle = BTIS.MetaDraw.LineStyle.Solid
                         End If
                         If newLineType = 2 Then
                             mDraw.LineColor = System.Drawing.Color.FromName("Red")
                             mDraw.LineWidth = 1
-                            mDraw.LineStyle = 0
+                            mDraw.LineStyle = BTIS.MetaDraw.LineStyle.Solid
                         End If
                         If newLineType = 3 Then
                             mDraw.LineColor = System.Drawing.Color.FromName("Red")
                             mDraw.LineWidth = 1
-                            mDraw.LineStyle = 0
+                            mDraw.LineStyle = BTIS.MetaDraw.LineStyle.Solid
                         End If
 
                     End If
@@ -1683,10 +1664,10 @@ Public Class frmOrgChart
 
             Case 11 'object created
                 If mDraw.Current > 5 Then 'Not toolbox or grid absent
-                    If mDraw.ObjType = 1 Then 'line object
+                    If mDraw.ObjType = OBJT_LINE Then 'line object
                         ' newLineType picks what NewLine makes: 1 org line, 2 one-way, 3
                         ' two-way influence line.
-                        mDraw.EditMode = 11  'itemdialog
+                        mDraw.EditMode = BTIS.MetaDraw.EditMode.User1  'itemdialog
                         If newLineType = 1 Then
                             NewLine(1) 'new line type 1 (Org Line)
                             lblobjtag.Text = mDraw.ObjTag
@@ -1727,12 +1708,12 @@ Public Class frmOrgChart
             Case 7
 
         End Select
-        If mDraw.ObjType = 1 Then 'line object
+        If mDraw.ObjType = OBJT_LINE Then 'line object
         Else
         End If
         ThisObj = mDraw.Current
     End Sub
-    Private Sub mDraw_hitOjbect(ByVal sender As Object, ByVal e As BTIS.MetaDraw.HitObjectEventArgs) Handles mDraw.HitObject
+    Private Sub mDraw_HitObject(ByVal sender As Object, ByVal e As BTIS.MetaDraw.HitObjectEventArgs) Handles mDraw.HitObject
 
         hitObjHandle = mDraw.Current
         objecthit = True
@@ -1774,43 +1755,37 @@ Public Class frmOrgChart
     End Sub
 
     Private Sub ToolStripILIne2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripILIne2.Click
-        mDraw.EditMode = 11
+        mDraw.EditMode = BTIS.MetaDraw.EditMode.User1
         mDraw.EventMask = 16416
-        Dim i As Integer = 2
         newLineType = 3
-        cmdNewOrgObj(i)
+        cmdNewOrgObj(2)
     End Sub
 
     Private Sub ToolStripOrgLine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripOrgLine.Click
-        mDraw.EditMode = 11
+        mDraw.EditMode = BTIS.MetaDraw.EditMode.User1
         mDraw.EventMask = 16416
         newLineType = 1
-        Dim i As Integer = 1
-        cmdNewOrgObj(i)
+        cmdNewOrgObj(1)
     End Sub
 
     Private Sub ToolStripIline1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripIline1.Click
-        mDraw.EditMode = 11
+        mDraw.EditMode = BTIS.MetaDraw.EditMode.User1
         mDraw.EventMask = 16416
-        Dim i As Integer = 3
         newLineType = 2
-        cmdNewOrgObj(i)
+        cmdNewOrgObj(3)
     End Sub
 
     Private Sub ToolStripDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripDelete.Click
-        mDraw.EditMode = 11  'itemdialog
-        Dim i As Integer = 5
-        cmdNewOrgObj(i)
+        mDraw.EditMode = BTIS.MetaDraw.EditMode.User1  'itemdialog
+        cmdNewOrgObj(5)
     End Sub
 
     Private Sub ToolStripOrgBlock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripOrgBlock.Click
-        Dim i As Integer
-        i = 0
-        mDraw.EditMode = 11  'itemdialog
-        mDraw.EventMask = 32
+        mDraw.EditMode = BTIS.MetaDraw.EditMode.User1  'itemdialog
+        mDraw.EventMask = BTIS.MetaDraw.EventMasks.Drawing
 
 
-        cmdNewOrgObj(i)
+        cmdNewOrgObj(0)
     End Sub
 
 
@@ -1823,7 +1798,7 @@ Public Class frmOrgChart
         mDraw.GridStyle = 0
         mDraw.GridColor = System.Drawing.Color.DarkSlateBlue
         mDraw.GridShow = 1
-        mDraw.EditMode = 11  'itemdialog
+        mDraw.EditMode = BTIS.MetaDraw.EditMode.User1  'itemdialog
         mDraw.ShowInvisible = True
         ToolStripEdit.Visible = True
         ToolStripInfluenceLines.Visible = False
@@ -1845,21 +1820,21 @@ Public Class frmOrgChart
         Dim icon As Short
         Dim title As String
 
-        icon = 3 + 32
+        icon = MsgBoxStyle.YesNoCancel Or MsgBoxStyle.Question
         title = "Exit Org Chart Edit"
         retcod = MsgBox(msg, icon, title)
-        ' 3 + 32 is Yes/No/Cancel; Cancel stays in edit mode.
-        If retcod = 2 Then 'Cancel
+        ' Cancel stays in edit mode.
+        If retcod = MsgBoxResult.Cancel Then 'Cancel
             Exit Sub
         End If
 
-        If retcod = 6 Then 'YES
+        If retcod = MsgBoxResult.Yes Then 'YES
             'Fall through code and call re-set Ochart routine below 
             'also save here 
             retcod = saveDBS()
             ' A 0 from saveDBS means the save failed; edit mode is left anyway.
             If retcod = 0 Then
-                icon = 16
+                icon = MsgBoxStyle.Critical
                 title = "Error saving data"
                 msg = "Error.  Your data was not saved."
                 retcod = MsgBox(msg, icon, title)
@@ -1880,8 +1855,8 @@ Public Class frmOrgChart
         If mDraw.Current > 5 Then mDraw.ObjSelected = False
         ToolStripEdit.Visible = False
         ToolStripInfluenceLines.Visible = True
-        mDraw.GridShow = 0
-        mDraw.EditMode = 0
+        mDraw.GridShow = BTIS.MetaDraw.GridView.None
+        mDraw.EditMode = BTIS.MetaDraw.EditMode.None
         ilines = -1
         ' The event mask goes back to 1 + 2 for viewing.
         mDraw.EventMask = 1 + 2
@@ -1895,12 +1870,11 @@ Public Class frmOrgChart
             msg = "You are in Edit Mode.  Your changes will not be saved.  Continue?"
             Dim icon As Short
             Dim title As String
-            ' 48 + 256 + 4 is Yes/No with a warning icon and No as default; No (7) keeps the form
-            ' open.
-            icon = 48 + 256 + 4
+            ' No keeps the form open.
+            icon = MsgBoxStyle.Exclamation Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.YesNo
             title = "Close org chart window"
             retcod = MsgBox(msg, icon, title)
-            If retcod = 7 Then
+            If retcod = MsgBoxResult.No Then
                 Exit Sub
             End If
         End If
@@ -1965,8 +1939,6 @@ Public Class frmOrgChart
             ' Reading ObjSelected can throw; Current then falls back to the background object 5.
             macted = mDraw.ObjSelected
         Catch ex As Exception
-            Dim o As String
-            o = "oh, oh!"
             mDraw.Current = 5
         End Try
         '-------------------------------------------------------------
@@ -1976,8 +1948,7 @@ Public Class frmOrgChart
 
         Dim frmpc As New frmPowerChart
 
-        Dim frm1 As New Form
-        frm1 = MdiParent
+        Dim frm1 As Form = MdiParent
         ' An MDI child whose caption contains "Power Chart" is focused instead of opening a second
         ' one.
         For Each frm2 As Form In frm1.MdiChildren
@@ -1999,12 +1970,12 @@ Public Class frmOrgChart
     End Sub
 
     Private Sub CopyToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToClipboardToolStripMenuItem.Click
-        mDraw.Modifications = 4
+        mDraw.Modifications = BTIS.MetaDraw.ModificationFlags.ChangedObjectsOnly
         mDraw.ExportOptions = 0
-        ' 256 is used only when influence lines are hidden, matching the Show/Hide choice;
+        ' HideInvisible is used only when influence lines are hidden, matching the Show/Hide choice;
         ' printing uses the same rule.
         If Not showLinesFlag Then
-            mDraw.ExportOptions = 256
+            mDraw.ExportOptions = BTIS.MetaDraw.ExportFlags.HideInvisible
         End If
         mDraw.CopyToClipboard(290, 0)
     End Sub
@@ -2018,16 +1989,16 @@ Public Class frmOrgChart
         Dim title1 As String
 
         msg = "Set printer page orientation to landscape in the upcoming printer preferences."
-        icon = 256 + 64
+        icon = MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Information
         title1 = "Chart Print Information"
         retc = MsgBox(msg, icon, title1)
 
         mDraw.ExportOptions = 0
         If Not showLinesFlag Then
-            mDraw.ExportOptions = 256
+            mDraw.ExportOptions = BTIS.MetaDraw.ExportFlags.HideInvisible
         End If
         With mDraw
-            .Modifications = 4
+            .Modifications = BTIS.MetaDraw.ModificationFlags.ChangedObjectsOnly
             .ExportLeft = 720
             .ExportTop = 720
             .Current = 5
