@@ -963,10 +963,6 @@ Namespace BTIS.MetaDraw
             Return n
         End Function
 
-        Public Function get_ObjCount(ByVal kind As Integer) As Integer
-            Return ObjCount(kind)
-        End Function
-
         ''' <summary>
         ''' Painting order: 2 sends the Current object to the back of its list, 4 moves it back one
         ''' place (behind the object painted before it).

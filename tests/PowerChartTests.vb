@@ -186,7 +186,7 @@ Public Class PowerChartTests
         frm.ToolStripPCFullSize.PerformClick()
         Assert.Equal(1.1, frm.mDrawPC.ZoomFactor)
         Clipboard.Clear()
-        frm.SaveToolStripMenuItem.PerformClick()
+        frm.CopyToClipboardToolStripMenuItem.PerformClick()
         Assert.True(Clipboard.ContainsImage())
     End Sub
 

@@ -1,20 +1,16 @@
 Partial Public Class frmPowerChart
     Inherits System.Windows.Forms.Form
-#Region "Windows Form Designer generated code "
-#End Region 
     '
     '
     Sub drawExistingPchart()
         Dim lx, ty As Integer
-        Dim scaleheight As Short
-        Dim ix As Object
+        Dim boxBottom As Short
+        Dim boxRight As Object
         Dim i As Short
-        Dim j, da, dc As Object
+        Dim j, boxLeft, boxTop As Object
         Dim pnts() As Short
         ReDim pnts(1)
         '
-        pCrec = 0
-        precs = 0
         mDrawPC.Current = 5
         ' Nodes and iline records share this one array, and each iline can fill up to three slots,
         ' so the entries beyond objrecs are headroom for split lines.
@@ -168,13 +164,13 @@ Partial Public Class frmPowerChart
                 mDrawPC.LineWidth = 2
                 mDrawPC.LineColor = Color.Black
                 mDrawPC.BackStyle = BTIS.MetaDraw.BackStyle.Transparent
-                da = orec(i).l_xs
-                dc = orec(i).t_ys
-                ix = orec(i).r_xf
+                boxLeft = orec(i).l_xs
+                boxTop = orec(i).t_ys
+                boxRight = orec(i).r_xf
                 ' b_yf passes through a Short here, so a bottom edge above 32767 raises an
                 ' overflow.
-                scaleheight = orec(i).b_yf
-                Call mDrawPC.AddObject(BTIS.MetaDraw.ObjectTypes.Rectangle, da, dc, ix, scaleheight)
+                boxBottom = orec(i).b_yf
+                Call mDrawPC.AddObject(BTIS.MetaDraw.ObjectTypes.Rectangle, boxLeft, boxTop, boxRight, boxBottom)
                 ' The tag holds the orec index, so resizePCobject can find this location from the
                 ' selected object.
                 mDrawPC.ObjTag = i
@@ -184,7 +180,7 @@ Partial Public Class frmPowerChart
                 mDrawPC.FontSize = 9
                 mDrawPC.FontName = "Arial"
                 mDrawPC.LineColor = Color.Black
-                Call mDrawPC.AddObject(BTIS.MetaDraw.ObjectTypes.Text, da + 50, dc + 40, da + 50, dc + 40)
+                Call mDrawPC.AddObject(BTIS.MetaDraw.ObjectTypes.Text, boxLeft + 50, boxTop + 40, boxLeft + 50, boxTop + 40)
                 mDrawPC.Text = orec(i).label
                 ' aobjnum1 ties the label to its rectangle so that a resize can move it.
                 orec(i).aobjnum1 = mDrawPC.Current
@@ -327,9 +323,6 @@ Partial Public Class frmPowerChart
             .Current = 4
             .LineStyle = BTIS.MetaDraw.LineStyle.Dot
             .LineWidth = 3
-            .LineColor = Color.FromName("red")
-            ' Only the last LineColor takes effect, so all three sample lines are dark gray and
-            ' differ only by style and width.
             .LineColor = Color.FromName("darkgray")
         End With
         st4n = Str(sx1 - 50) & Str(sy1 + 20) & Str(sx1 + 30) & Str(sy1 + 20)
@@ -348,7 +341,6 @@ Partial Public Class frmPowerChart
             .Current = 4
             .LineStyle = BTIS.MetaDraw.LineStyle.Dash
             .LineWidth = 2
-            .LineColor = Color.FromName("blue")
             .LineColor = Color.FromName("darkgray")
         End With
         lx2 = lx1 + lot

@@ -45,14 +45,13 @@ Partial Public Class frmPowerChart
         linetypeset = linetypenum
     End Function
     Private Sub drawPlines()
-        Dim linecolor As String
+        Dim lineCoords As String
         Dim pparam As Object
         Dim x, y, w, h As Integer
         Dim chsize As Integer
         Dim preckey As Object
         Dim pkey As Short
         Dim p As Object
-        Dim otype As Short
         Dim ltype As Short
         Dim lpoint(1) As Short
         Dim parray(1) As Point
@@ -73,7 +72,7 @@ Partial Public Class frmPowerChart
             w = prec(preckey + pkey).r_xf
             h = prec(preckey + pkey).b_yf
             trimPCLine(x, y, w, h)
-            linecolor = Str(x) & Str(y) & Str(w) & Str(h)
+            lineCoords = Str(x) & Str(y) & Str(w) & Str(h)
             mDrawPC.Current = 4
             ltype = prec(preckey + pkey).ilinetype
             mDrawPC.LineWidth = 2
@@ -82,19 +81,16 @@ Partial Public Class frmPowerChart
                     mDrawPC.LineColor = System.Drawing.Color.FromName("silver")
                     mDrawPC.LineWidth = 1
                 Case 1 To 3
-                    mDrawPC.LineStyle = 0
+                    mDrawPC.LineStyle = BTIS.MetaDraw.LineStyle.Solid
                     mDrawPC.LineColor = System.Drawing.Color.FromName("darkgray")
                 Case 4 To 6
-                    mDrawPC.LineStyle = 2
-                    mDrawPC.LineColor = System.Drawing.Color.FromName("red")
+                    mDrawPC.LineStyle = BTIS.MetaDraw.LineStyle.Dot
                     mDrawPC.LineColor = System.Drawing.Color.FromName("darkgray")
                 Case 7 To 9
-                    mDrawPC.LineStyle = 1
-                    mDrawPC.LineColor = System.Drawing.Color.FromName("blue")
+                    mDrawPC.LineStyle = BTIS.MetaDraw.LineStyle.Dash
                     mDrawPC.LineColor = System.Drawing.Color.FromName("darkgray")
                 Case 10
-                    mDrawPC.LineStyle = 2
-                    mDrawPC.LineColor = System.Drawing.Color.FromName("blue")
+                    mDrawPC.LineStyle = BTIS.MetaDraw.LineStyle.Dot
                     mDrawPC.LineColor = System.Drawing.Color.FromName("silver")
                     mDrawPC.LineWidth = 1
             End Select
@@ -103,11 +99,11 @@ Partial Public Class frmPowerChart
             p = 1
             parray(0).X = w
             parray(0).Y = h
-            pparam = mDrawPC.ObjSetParams(1, p, parray, 0)
+            pparam = mDrawPC.ObjSetParams(1, p, parray, BTIS.MetaDraw.CoordType.Pixels)
             p = 1
             parray(0).X = x
             parray(0).Y = y
-            pparam = mDrawPC.ObjSetParams(0, p, parray, 0)
+            pparam = mDrawPC.ObjSetParams(0, p, parray, BTIS.MetaDraw.CoordType.Pixels)
             mDrawPC.ObjTag = preckey + pkey
             mDrawPC.ObjVisible = True
             ArrowsPC(preckey + pkey, prec(preckey + pkey).ilinetype)
@@ -149,20 +145,16 @@ Partial Public Class frmPowerChart
         Dim currec As Object
         Dim newcurrec As Object
         Dim selectflg As Boolean
-        Dim ermsg As String
-        Dim exc As Exception
         Try
             currec = mDrawPC.ObjSelected
-        Catch exc
-            ermsg = "oh, oh!"
+        Catch
             mDrawPC.Current = 5
         End Try
         Select Case e.Type
             Case 1
                 Try
                     selectflg = mDrawPC.ObjSelected
-                Catch exc
-                    ermsg = "oh, oh!"
+                Catch
                     mDrawPC.Current = 5
                 End Try
                 If mDrawPC.Current < 1 Then
@@ -182,11 +174,11 @@ Partial Public Class frmPowerChart
                     ' An untagged object, such as a legend shape, has no record to move.
                     If mDrawPC.ObjTag = "" Then mDrawPC.ObjSelected = False
                     Select Case mDrawPC.ObjType
-                        Case 1
+                        Case OBJT_LINE
                             mDrawPC.EditFlags = (EditFlags.EditParams)
-                        Case 2
+                        Case BTIS.MetaDraw.ObjectTypes.ObjRect
                             mDrawPC.EditFlags = (1 Or 8 Or 16 Or 32)
-                        Case 0
+                        Case BTIS.MetaDraw.ObjectTypes.Group
                             mDrawPC.EditFlags = (1 Or 8 Or 16)
                         Case Else
                             mDrawPC.EditFlags = EditFlags.EditParams
@@ -198,11 +190,11 @@ Partial Public Class frmPowerChart
                         currec = mDrawPC.Current
                         With mDrawPC
                             .Current = 4
-                            .FillStyle = 1
-                            .LineStyle = 1
+                            .FillStyle = BTIS.MetaDraw.FillStyle.Transparent
+                            .LineStyle = BTIS.MetaDraw.LineStyle.Dash
                             .LineWidth = 1
                             .LineColor = System.Drawing.Color.FromName("black")
-                            .BackStyle = 0
+                            .BackStyle = BTIS.MetaDraw.BackStyle.Transparent
                         End With
                     End If
                 End If
@@ -215,7 +207,7 @@ Partial Public Class frmPowerChart
                         mDrawPC.Current = newcurrec
                     End If
                 End If
-                mDrawPC.EditMode = 11
+                mDrawPC.EditMode = BTIS.MetaDraw.EditMode.User1
                 mDrawPC.EventMask = 499
             Case 3
                 mDrawPC.ObjMove(10)
@@ -244,7 +236,7 @@ Partial Public Class frmPowerChart
             Case 0
                 frmLocAdd.DefInstance.ShowDialog()
                 If cancelflag = True Then Exit Sub
-                mDrawPC.EditMode = 2
+                mDrawPC.EditMode = BTIS.MetaDraw.EditMode.Rectangle
                 recttype = "lorec"
             Case 1
                 Try
@@ -265,7 +257,6 @@ Partial Public Class frmPowerChart
     Public Sub TransferMap(ByRef r As Short, ByRef c As Short, ByRef tflag As Boolean)
         Dim pgrowctr As Object
         Dim pgcolctr As Object
-        Dim HCinc As Short
         Dim rowctr As Object
         Dim colctr As Object
         Dim hcrowctr As Object
@@ -343,18 +334,18 @@ Partial Public Class frmPowerChart
     End Sub
     Public Sub moveLocBox(ByVal objrec As Integer)
         Dim template As System.Drawing.Rectangle
-        Dim pptop, ppleft, pproght, ppbot As Integer
+        Dim pptop, ppleft, ppright, ppbot As Integer
         orec(objrec).t_ys = mDrawPC.ObjTop 'y
         orec(objrec).l_xs = mDrawPC.ObjLeft 'x
         orec(objrec).r_xf = mDrawPC.ObjRight 'wx
         orec(objrec).b_yf = mDrawPC.ObjBottom 'wy
         pptop = mDrawPC.ObjTop
         ppleft = mDrawPC.ObjLeft
-        pproght = mDrawPC.ObjRight
+        ppright = mDrawPC.ObjRight
         ppbot = mDrawPC.ObjBottom
         mDrawPC.Current = orec(objrec).aobjnum1
         template = New Rectangle(ppleft + 50, pptop + 40, mDrawPC.ObjGetBounds.Width, mDrawPC.ObjGetBounds.Height)
-        mDrawPC.ObjSetBounds(template, 0)
+        mDrawPC.ObjSetBounds(template, BTIS.MetaDraw.CoordType.Pixels)
     End Sub
     Public Sub nodecheck()
         Dim contctr As Short
@@ -413,11 +404,11 @@ Partial Public Class frmPowerChart
         cmdNewPCObj(0)
         With mDrawPC
             .Current = 4
-            .FillStyle = 1
-            .LineStyle = 1
+            .FillStyle = BTIS.MetaDraw.FillStyle.Transparent
+            .LineStyle = BTIS.MetaDraw.LineStyle.Dash
             .LineWidth = 2
             .LineColor = System.Drawing.Color.FromName("black")
-            .BackStyle = 0
+            .BackStyle = BTIS.MetaDraw.BackStyle.Transparent
         End With
     End Sub
 
@@ -467,9 +458,9 @@ Partial Public Class frmPowerChart
             mDrawPC.ZoomFactor = 0.9
             viewMode = "normal"
             If mDrawPC.Current > 5 Then mDrawPC.ObjSelected = False
-            mDrawPC.GridShow = 0
+            mDrawPC.GridShow = BTIS.MetaDraw.GridView.None
             mDrawPC.EditMode = EditMode.None
-            mDrawPC.EventMask = 0
+            mDrawPC.EventMask = BTIS.MetaDraw.EventMasks.None
             ToolStripEditMode.Visible = False
             ToolStripMain.Visible = True
         End If
@@ -502,7 +493,7 @@ Partial Public Class frmPowerChart
         End If
     End Sub
 
-    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
+    Private Sub CopyToClipboardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToClipboardToolStripMenuItem.Click
         mDrawPC.Modifications = (ModificationFlags.ChangedObjectsOnly)
         mDrawPC.CopyToClipboard(ClipboardFormat.ClipMetadraw, 0)
     End Sub
@@ -525,17 +516,14 @@ Partial Public Class frmPowerChart
     End Sub
 
     Private Sub mDrawPC_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles mDrawPC.MouseDown
-        Dim chineCheck As Integer
+        Dim ocurrent As Integer
         Dim selectflg As Object
         Dim currec As Object
-        Dim ermsg As String
-        Dim exc As Exception
-        chineCheck = mDrawPC.Current
+        ocurrent = mDrawPC.Current
         If mDrawPC.Current >= 5 Then selectflg = mDrawPC.ObjSelected
         Try
             currec = mDrawPC.ObjSelected
-        Catch exc
-            ermsg = "oh, oh!"
+        Catch
             mDrawPC.Current = 5
         End Try
     End Sub

@@ -120,7 +120,7 @@ Partial Public Class frmPowerChart
 
         Dim besthub, nextbest, i_row, j As Short
         Dim icolumn, columncount, rowcount, c_row, c_column, bubble As Short
-        Dim alphabet As Short
+        Dim irow As Short
         Dim flag As Boolean
         Dim MaxColCount As Short = 5
         For bubble = 1 To 12
@@ -215,16 +215,16 @@ Partial Public Class frmPowerChart
         End If
 
         For icolumn = 1 To 7
-            For alphabet = 1 To 5
-                If PageChart(icolumn, alphabet) > 0 Then
-                    c_row = PageChart(icolumn, alphabet)
-                    PlaceAllNodes(icolumn, alphabet, c_row)
+            For irow = 1 To 5
+                If PageChart(icolumn, irow) > 0 Then
+                    c_row = PageChart(icolumn, irow)
+                    PlaceAllNodes(icolumn, irow, c_row)
                 End If
-            Next alphabet
+            Next irow
         Next icolumn
     End Sub
     Sub PlaceAllNodes(ByRef col As Short, ByRef row As Short, ByRef blid As Short)
-        Dim i, alphabet
+        Dim i, bu
         Dim row_counter As Short
         Dim match As Boolean
         row_counter = 0
@@ -233,8 +233,8 @@ Partial Public Class frmPowerChart
             If node(i).hubBlockID = blid Then
                 match = False
                 'find node.dc in BUList
-                For alphabet = 1 To BUcount
-                    If node(i).dC = BUList(alphabet) Then match = True : Exit For
+                For bu = 1 To BUcount
+                    If node(i).dC = BUList(bu) Then match = True : Exit For
                 Next
                 ' When no free cell is found, the node is neither placed nor added to BUList.
                 If match = False Then
@@ -302,9 +302,9 @@ Partial Public Class frmPowerChart
     End Sub
     Public Sub arrowgonePC(ByVal i As Short)
         ' A handle of zero or less means that arrow was never drawn.
-        If prec(i).aobjnum1 > 0 Then mDrawPC.RemoveObject(CType(prec(i).aobjnum1, BTIS.MetaDraw.ObjHandle))
-        If prec(i).aobjnum2 > 0 Then mDrawPC.RemoveObject(CType(prec(i).aobjnum2, BTIS.MetaDraw.ObjHandle))
-        If prec(i).aobjnum3 > 0 Then mDrawPC.RemoveObject(CType(prec(i).aobjnum3, BTIS.MetaDraw.ObjHandle))
-        If prec(i).aobjnum4 > 0 Then mDrawPC.RemoveObject(CType(prec(i).aobjnum4, BTIS.MetaDraw.ObjHandle))
+        If prec(i).aobjnum1 > 0 Then mDrawPC.RemoveObject(prec(i).aobjnum1)
+        If prec(i).aobjnum2 > 0 Then mDrawPC.RemoveObject(prec(i).aobjnum2)
+        If prec(i).aobjnum3 > 0 Then mDrawPC.RemoveObject(prec(i).aobjnum3)
+        If prec(i).aobjnum4 > 0 Then mDrawPC.RemoveObject(prec(i).aobjnum4)
     End Sub
 End Class

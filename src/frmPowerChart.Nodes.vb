@@ -3,32 +3,17 @@ Imports BTIS.MetaDraw
 Partial Public Class frmPowerChart
     Inherits System.Windows.Forms.Form
 
-#Region "draw mini powerchart for drag"
-
-#End Region
-
     Public Sub drawnode(ByRef cobjrec As Integer, ByRef ypos As Integer, ByRef xpos As Integer)
 
-        Dim plinearr As String
-        Dim r, r1, r2, r3, r4 As Drawing.Rectangle
+        Dim r, r1, r2 As Drawing.Rectangle
         Dim rect As Drawing.Rectangle
-        Dim xbw As Integer
-        Dim ybw As Integer
-
-        Dim cnt4 As Integer
-        Dim lndx As Integer
-        Dim rct As Drawing.Rectangle
-        Dim ixpos As Integer
-        Dim iypos As Integer
 
         Dim bw As Short
         Dim cnt As Short
-        Dim cnt5 As Short
-        Dim i As Integer
         bw = 400
         cnt = 0
 
-        mDrawPC.EventMask = 0
+        mDrawPC.EventMask = BTIS.MetaDraw.EventMasks.None
 
         Dim xcell As Short
         Dim ycell As Short
@@ -39,27 +24,22 @@ Partial Public Class frmPowerChart
         Dim i6 As Integer
         Dim t1 As Object
         Dim t2 As Object
-        Dim txambs As Object
+        Dim t3 As Object
         Dim t4 As Object
         Dim t5 As Object
         Dim t6 As Object
         Dim t7 As Object
         Dim t8 As Object
         Dim t9 As Object
-        Dim t10 As Object
         Dim sname As String
         Dim sname1 As String
-        Dim nhandles As Integer
-        Dim xbtab As Short
-        Dim ybtab As Short
+        Dim textLeft As Short
+        Dim textWidth As Short
         Dim strb As String
         Dim sample As String
-        Dim plstyl As Integer
         Dim pblnk As Boolean
 
         Dim r5 As Drawing.Rectangle
-        Dim r6 As Drawing.Rectangle
-        Dim r7 As Drawing.Rectangle
         Dim i7 As Integer
         Dim pt As Drawing.Point
         Dim pt1 As Drawing.Point
@@ -77,7 +57,6 @@ Partial Public Class frmPowerChart
         sname1 = IO.Path.Combine(dataPath, sname)
         sname1 = IO.Path.Combine(appPath, sname)
         mDrawPC.LoadPicture(sname1, PictureSource.Filename, PictureType.MetaFile)
-        rect = New Drawing.Rectangle
         rect = mDrawPC.ObjGetBounds(CoordType.Pixels)
         i7 = rect.Top
         i2 = rect.Left
@@ -119,9 +98,9 @@ Partial Public Class frmPowerChart
         t2 = mDrawPC.ObjType
 
         mDrawPC.ObjMove(12)             'apc
-        txambs = mDrawPC.get_ObjCount(ObjHandle.hIcon)
-        t4 = mDrawPC.get_ObjCount(ObjHandle.hRectangle)
-        t5 = mDrawPC.get_ObjCount(ObjHandle.hMetafile)
+        t3 = mDrawPC.ObjCount(ObjHandle.hIcon)
+        t4 = mDrawPC.ObjCount(ObjHandle.hRectangle)
+        t5 = mDrawPC.ObjCount(ObjHandle.hMetafile)
         mDrawPC.ObjMove(5)
         t1 = mDrawPC.ObjType
         mDrawPC.ObjMove(0)
@@ -130,8 +109,7 @@ Partial Public Class frmPowerChart
         mDrawPC.ObjMove(5)           'bpc
         t6 = mDrawPC.ObjType
 
-        Dim r10 As New Drawing.Rectangle()
-        r10 = mDrawPC.ObjGetBounds(CoordType.Pixels)
+        Dim r10 As Drawing.Rectangle = mDrawPC.ObjGetBounds(CoordType.Pixels)
         ' Both text rows are 120 pixels wider than the object found above and have zero height.
         ' The title row sits 130 pixels below the name row.
         r1 = New Drawing.Rectangle(r10.Left, r10.Top, r10.Width + 120, 0)
@@ -142,7 +120,6 @@ Partial Public Class frmPowerChart
         mDrawPC.ObjMove(0)           'cpc
         t7 = mDrawPC.ObjType
 
-        mDrawPC.Text = "Yetti Yetti Yetti"
         ' The name is the first letter of the first name, a period and a space, then the trimmed
         ' last name. An empty first name leaves only ". " before the last name.
         mDrawPC.Text = Mid(prec(cobjrec).firstname, 1, 1) & ". " & Trim(prec(cobjrec).lastname)
@@ -151,12 +128,12 @@ Partial Public Class frmPowerChart
         mDrawPC.TextStyle = TextStyle.Bold
         mDrawPC.FontName = "Arial"
         mDrawPC.FontSize = 8
-        xbtab = mDrawPC.ObjLeft
-        ybtab = mDrawPC.ObjRight - mDrawPC.ObjLeft
+        textLeft = mDrawPC.ObjLeft
+        textWidth = mDrawPC.ObjRight - mDrawPC.ObjLeft
         ' Both rows are centred against the same width, r10.Width + 120, so the name and title
         ' line up.
-        centertext(xbtab, ybtab, (r10.Width + 120))
-        mDrawPC.TextStyle = 0
+        centertext(textLeft, textWidth, (r10.Width + 120))
+        mDrawPC.TextStyle = BTIS.MetaDraw.TextStyle.Plain
         mDrawPC.ObjMove(0)           'dpc
         t8 = mDrawPC.ObjType
         mDrawPC.ObjVisible = True
@@ -173,10 +150,10 @@ Partial Public Class frmPowerChart
         mDrawPC.TextStyle = TextStyle.Bold
         mDrawPC.FontName = "Arial"
         mDrawPC.FontSize = 7
-        xbtab = mDrawPC.ObjLeft
-        ybtab = mDrawPC.ObjRight - mDrawPC.ObjLeft
-        centertext(xbtab, ybtab, (r10.Width + 120))
-        mDrawPC.TextStyle = 0
+        textLeft = mDrawPC.ObjLeft
+        textWidth = mDrawPC.ObjRight - mDrawPC.ObjLeft
+        centertext(textLeft, textWidth, (r10.Width + 120))
+        mDrawPC.TextStyle = BTIS.MetaDraw.TextStyle.Plain
         mDrawPC.ObjMove(12)             'apc
         mDrawPC.ObjOpened = False
         mDrawPC.ObjMove(0)           'closes group, ecpc
@@ -212,7 +189,7 @@ Partial Public Class frmPowerChart
         mDrawPC.ObjMove(12)    'cpc
         mDrawPC.ObjMove(5)        'bpc
         t9 = mDrawPC.ObjType
-        mDrawPC.LineStyle = 0
+        mDrawPC.LineStyle = BTIS.MetaDraw.LineStyle.Solid
         r = mDrawPC.ObjGetBounds(CoordType.Pixels)
         ' The third outline grows 5 pixels less on every side than the other two, so it sits
         ' inside them. It is also green.
@@ -483,11 +460,11 @@ Partial Public Class frmPowerChart
                         i = 1
                         vpt(0).X = l8
                         vpt(0).Y = l11
-                        lok = .ObjSetParams(0, i, vpt, 0)
+                        lok = .ObjSetParams(0, i, vpt, BTIS.MetaDraw.CoordType.Pixels)
                         i = 1
                         vpt(0).X = l9
                         vpt(0).Y = l10
-                        lok = .ObjSetParams(1, i, vpt, 0)
+                        lok = .ObjSetParams(1, i, vpt, BTIS.MetaDraw.CoordType.Pixels)
                         curobj = .Current
                         ArrowsPC(k + j, prec(k + j).ilinetype)
 
@@ -596,10 +573,6 @@ Partial Public Class frmPowerChart
         Dim i2 As Integer
         Dim cnt As Integer
         Dim i As Integer
-        Dim mline As String
-        Dim plinearr() As Integer
-        Dim chariarr() As Integer
-        Dim plinerec As Integer
 
         Dim i3 As Integer
 

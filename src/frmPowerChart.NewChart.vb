@@ -199,8 +199,8 @@ Partial Public Class frmPowerChart
 	''' skipped, and with 1, 4 or 7 the start head is skipped.
 	''' </summary>
 	Sub ArrowsPC(ByRef objrec As Short, ByRef sides As Short)
-        Dim sx1, sy1 As Single
-        Dim rx1, ry1, vgx, vgy, varc, vdist As Single
+        Dim rx2, ry2 As Single
+        Dim rx1, ry1, sx1, sy1, sx2, sy2 As Single
         Dim k As Short ' arrow geomtry coeficient
         Dim a As Single
         Dim Points() As Point
@@ -219,13 +219,13 @@ Partial Public Class frmPowerChart
         pix = 1
         ' Point 1 is the line's end and point 0 its start. Both are read before AddObject moves
         ' Current to the new objects.
-        Points = mDrawPC.ObjGetParams(1, pix, 0)
+        Points = mDrawPC.ObjGetParams(1, pix, BTIS.MetaDraw.CoordType.Pixels)
         Dim rx As Integer = Points(0).X
         Dim sx As Integer
         Dim fsx As Single
         Dim ry As Integer = Points(0).Y '1 end
         pix = 1
-        Points = mDrawPC.ObjGetParams(0, pix, 0)
+        Points = mDrawPC.ObjGetParams(0, pix, BTIS.MetaDraw.CoordType.Pixels)
         sx = Points(0).X
         Dim sy As Integer = Points(0).Y '0 start
         '
@@ -250,23 +250,23 @@ Partial Public Class frmPowerChart
         rx1 = Int(rx - (Math.Cos(a + PI_6) * k * fsx))
         ry1 = Int(ry - (Math.Sin(a + PI_6) * k * fsx))
 
-        sx1 = Int(rx - (Math.Cos(a - PI_6) * k * fsx))
-        sy1 = Int(ry - (Math.Sin(a - PI_6) * k * fsx))
+        rx2 = Int(rx - (Math.Cos(a - PI_6) * k * fsx))
+        ry2 = Int(ry - (Math.Sin(a - PI_6) * k * fsx))
 
         b(1) = Str(rx) & Str(ry) & Str(rx1) & Str(ry1)
-        b(2) = Str(rx) & Str(ry) & Str(sx1) & Str(sy1)
+        b(2) = Str(rx) & Str(ry) & Str(rx2) & Str(ry2)
         '
-        vgx = Int(sx + (Math.Cos(a + PI_6) * k * fsx))
-        vgy = Int(sy + (Math.Sin(a + PI_6) * k * fsx))
-        varc = Int(sx + (Math.Cos(a - PI_6) * k * fsx))
-        vdist = Int(sy + (Math.Sin(a - PI_6) * k * fsx))
-        b(3) = Str(sx) & Str(sy) & Str(vgx) & Str(vgy)
-        b(4) = Str(sx) & Str(sy) & Str(varc) & Str(vdist)
+        sx1 = Int(sx + (Math.Cos(a + PI_6) * k * fsx))
+        sy1 = Int(sy + (Math.Sin(a + PI_6) * k * fsx))
+        sx2 = Int(sx + (Math.Cos(a - PI_6) * k * fsx))
+        sy2 = Int(sy + (Math.Sin(a - PI_6) * k * fsx))
+        b(3) = Str(sx) & Str(sy) & Str(sx1) & Str(sy1)
+        b(4) = Str(sx) & Str(sy) & Str(sx2) & Str(sy2)
         '
         mDrawPC.Current = 4
-        mDrawPC.LineStyle = 0
+        mDrawPC.LineStyle = BTIS.MetaDraw.LineStyle.Solid
         mDrawPC.LineColor = System.Drawing.Color.FromName("darkgray")
-        mDrawPC.LineWidth = 2 : mDrawPC.LineWidth = 1
+        mDrawPC.LineWidth = 1
         '
         If sides = 0 Or sides = 10 Then '(0)Right=out bound 10 bidirectional
         Else
@@ -276,19 +276,19 @@ Partial Public Class frmPowerChart
                 mDrawPC.ObjVisible = True
                 mDrawPC.ObjTag = "arrow"
 
-                mDrawPC.AddObject(OBJT_LINE, rx, ry, sx1, sy1)
+                mDrawPC.AddObject(OBJT_LINE, rx, ry, rx2, ry2)
                 prec(objrec).aobjnum2 = mDrawPC.Current
                 mDrawPC.ObjTag = "arrow"
                 mDrawPC.ObjVisible = True
             End If
             ' (1)Left (4)bidirectionnal (7) both directions
             If sides <> 1 And sides <> 4 And sides <> 7 Then
-                mDrawPC.AddObject(OBJT_LINE, sx, sy, vgx, vgy)
+                mDrawPC.AddObject(OBJT_LINE, sx, sy, sx1, sy1)
                 prec(objrec).aobjnum3 = mDrawPC.Current
                 mDrawPC.ObjVisible = True
                 mDrawPC.ObjTag = "arrow"
 
-                mDrawPC.AddObject(OBJT_LINE, sx, sy, varc, vdist)
+                mDrawPC.AddObject(OBJT_LINE, sx, sy, sx2, sy2)
                 prec(objrec).aobjnum4 = mDrawPC.Current
                 mDrawPC.ObjTag = "arrow"
                 mDrawPC.ObjVisible = True

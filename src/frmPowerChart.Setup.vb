@@ -32,8 +32,6 @@ Partial Public Class frmPowerChart
 #Region "Form and Subroutines"
 
     Private Sub frmPowerChart_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Me.Width = 730
-        Me.Height = 570
         'After form loads, reset the form and meta draw size.
         Me.Width = 805
         Me.Height = 630
@@ -111,7 +109,7 @@ Partial Public Class frmPowerChart
         accountNameHolder = activeAccountName
         Me.Text = "Power Chart: " & activeAccountName
         'For the power chart, we will only display the blocks.  Since there will never be alot of block in the power chart.
-        Dim noBlks, rtn As Integer
+        Dim noBlks As Integer
         Dim noCnts As Boolean = False
         ' AutoScale is turned off so the fixed 0.9 zoom takes effect. changeMode switches it back
         ' to First only when chrtscale is "norm".
@@ -148,9 +146,7 @@ Partial Public Class frmPowerChart
         ' With zero or one block there is nothing to relate, so the user is told and False is
         ' returned; Load then draws nothing.
         If noBlks <= 1 Then
-            Dim tstring As String
-            tstring = "Not enough contacts exists to build a Power Chart"
-            Dim nRtn2 As Integer = MsgBox(tstring, MsgBoxStyle.Information, "Power Chart Information")
+            MsgBox("Not enough contacts exists to build a Power Chart", MsgBoxStyle.Information, "Power Chart Information")
             Return (False)
         End If
         Return (True)
@@ -189,7 +185,7 @@ Partial Public Class frmPowerChart
             Dim message As String
             message = "Only the Location Box Object can be deleted from the Power Chart."
             Dim style As Short, title As String, response As Short
-            style = 64
+            style = MsgBoxStyle.Information
             title = "Delete Chart Object"
             response = MsgBox(message, style, title)
             Return 0
@@ -202,7 +198,7 @@ Partial Public Class frmPowerChart
             Dim message As String
             Dim style As Short, title As String
             message = "Only the Location Box Object can be deleted from the Power Chart."
-            style = 64
+            style = MsgBoxStyle.Information
             title = "Delete Chart Object"
             response = MsgBox(message, style, title)
             Return 0
@@ -214,7 +210,7 @@ Partial Public Class frmPowerChart
             Dim message As String
             Dim style As Short, title As String
             message = "Only the Location Box Object can be deleted from the Power Chart."
-            style = 64
+            style = MsgBoxStyle.Information
             title = "Chart Delete Object"
             response = MsgBox(message, style, title)
             Return 0
